@@ -1,0 +1,5 @@
+Imports System.Drawing.Color
+Partial Class MoneyNetTransfer
+    Inherits System.Web.UI.Page
+
+End Class

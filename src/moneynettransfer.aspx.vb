@@ -1,0 +1,4 @@
+Partial Public Class MoneyNetTransfer
+    Inherits System.Web.UI.Page
+
+End Class
