@@ -12,7 +12,7 @@ Imports Pelravia.UserControls
 Partial Class MoneyNetTransfer
     Inherits System.Web.UI.Page
 
-    Protected Overloads Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Protected Overloads Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If (Not Page.IsPostBack) Then
             Try
                 BindAccountGrid()

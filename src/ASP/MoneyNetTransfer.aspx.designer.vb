@@ -224,7 +224,7 @@ Namespace ASP
             ctrl.AutoPostBack = True
             CType(ctrl, IAttributeAccessor).SetAttribute("AllowSorting", "True")
             CType(ctrl, IAttributeAccessor).SetAttribute("onclick", "RadioCheck(this);")
-            AddHandler ctrl.CheckedChanged, AddressOf a
+            AddHandler ctrl.CheckedChanged, AddressOf checked_changed
             Return ctrl
         End Function
 

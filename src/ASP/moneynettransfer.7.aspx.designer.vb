@@ -6,22 +6,6 @@ Namespace ASP
 Partial Public Class moneynettransfer_aspx
     Inherits Global.MoneyNetTransfer
 
-    Protected WithEvents uxDeleteReceipientGrid As Global.System.Web.UI.WebControls.GridView
-
-    Protected WithEvents uxBackMain5 As Global.System.Web.UI.WebControls.Button
-
-    Protected WithEvents uxDeleteReceipientDiv As Global.System.Web.UI.HtmlControls.HtmlGenericControl
-
-    Protected WithEvents uxDeleteReceipientBankGrid As Global.System.Web.UI.WebControls.GridView
-
-    Protected WithEvents uxBackMain6 As Global.System.Web.UI.WebControls.Button
-
-    Protected WithEvents uxDeleteReceipientBankDiv As Global.System.Web.UI.HtmlControls.HtmlGenericControl
-
-    Protected WithEvents uxAccountDetailsGridView As Global.System.Web.UI.WebControls.View
-
-    Protected WithEvents uxHelpDeskMV As Global.System.Web.UI.WebControls.MultiView
-
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControluxDeleteReceipientGrid() As GridView
         Dim grid As GridView = New GridView()
