@@ -175,7 +175,7 @@ Namespace MelleLio.WsHelpDesk.Proxy
             SyncLock Data
                 Dim table As DataTable = Data.Tables("Receipient")
                 Dim row As DataRow = If(id = 0, Nothing, Find("Receipient", "Id", id))
-                If id <> 0 AndAlso row Is Nothing Then Return "Recipient not found."
+                If row Is Nothing AndAlso (id <> 0 OrElse values("Mode") <> "1") Then Return "Recipient not found."
                 Select Case values("Mode")
                     Case "1"
                         If row Is Nothing Then
@@ -217,7 +217,7 @@ Namespace MelleLio.WsHelpDesk.Proxy
             SyncLock Data
                 Dim table As DataTable = Data.Tables("ReceipientsBank")
                 Dim row As DataRow = If(id = 0, Nothing, Find("ReceipientsBank", "ID", id))
-                If id <> 0 AndAlso row Is Nothing Then Return "Recipient bank not found."
+                If row Is Nothing AndAlso (id <> 0 OrElse values("Mode") <> "1") Then Return "Recipient bank not found."
                 Select Case values("Mode")
                     Case "1"
                         Dim recipient As DataRow = Find("Receipient", "Id", values("ReceipientID"))

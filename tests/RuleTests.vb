@@ -128,6 +128,7 @@ Public Class RuleTests
     Public Sub AccountsGrid_ShowsAndHidesBalanceAndPagesToTheSixthAccount()
         Dim page As New PageBrowser()
         page.Open().Choose("uxMakePayment")
+        Assert.Contains("var grid = document.getElementById(""ctl00_CPH_HelpDesk_uxaccountdetailsGV"");", page.Html)
         Dim show As String = Regex.Match(page.Html, "[^;']*uxaccountdetailsGV\$ctl02\$uxShowBalance").Value
         page.PostBack(show, "")
         Assert.Contains("GB29 0001 0000 1001 Current City Branch 15250.75 Cr Hide Balance", page.Text())
