@@ -1,7 +1,6 @@
 ' Stand-in for Crystal Reports (CrystalDecisions.*), which cannot be had here: it reads no .rpt
 ' design and renders the report as a plain one-page PDF: the title, then each column and value of
 ' the first row of the data's first table.
-Imports System.IO
 Imports System.Text
 
 Namespace CrystalDecisions.Shared
@@ -45,6 +44,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
 
         ''' <summary>One A4 page of Helvetica text, a line each.</summary>
         Private Shared Function RenderPdf(ByVal lines As List(Of String)) As Byte()
+            Dim latin As Encoding = Encoding.GetEncoding(1252)
             Dim content As New StringBuilder("BT /F1 12 Tf 50 800 Td 16 TL" & vbLf)
             For Each line As String In lines
                 content.Append("(" & line.Replace("\", "\\").Replace("(", "\(").Replace(")", "\)") & ") Tj T*" & vbLf)
@@ -55,20 +55,20 @@ Namespace CrystalDecisions.CrystalReports.Engine
                 "<< /Type /Pages /Kids [3 0 R] /Count 1 >>",
                 "<< /Type /Page /Parent 2 0 R /MediaBox [0 0 595 842] /Resources << /Font << /F1 4 0 R >> >> /Contents 5 0 R >>",
                 "<< /Type /Font /Subtype /Type1 /BaseFont /Helvetica /Encoding /WinAnsiEncoding >>",
-                "<< /Length " & Encoding.GetEncoding(1252).GetByteCount(content.ToString()) & " >>" & vbLf & "stream" & vbLf & content.ToString() & vbLf & "endstream"}
+                "<< /Length " & latin.GetByteCount(content.ToString()) & " >>" & vbLf & "stream" & vbLf & content.ToString() & vbLf & "endstream"}
             Dim pdf As New StringBuilder("%PDF-1.4" & vbLf)
             Dim offsets As New List(Of Integer)
             For i As Integer = 0 To objects.Length - 1
-                offsets.Add(Encoding.GetEncoding(1252).GetByteCount(pdf.ToString()))
+                offsets.Add(latin.GetByteCount(pdf.ToString()))
                 pdf.Append((i + 1) & " 0 obj" & vbLf & objects(i) & vbLf & "endobj" & vbLf)
             Next
-            Dim xref As Integer = Encoding.GetEncoding(1252).GetByteCount(pdf.ToString())
+            Dim xref As Integer = latin.GetByteCount(pdf.ToString())
             pdf.Append("xref" & vbLf & "0 " & (objects.Length + 1) & vbLf & "0000000000 65535 f " & vbLf)
             For Each offset As Integer In offsets
                 pdf.Append(offset.ToString("0000000000") & " 00000 n " & vbLf)
             Next
             pdf.Append("trailer" & vbLf & "<< /Size " & (objects.Length + 1) & " /Root 1 0 R >>" & vbLf & "startxref" & vbLf & xref & vbLf & "%%EOF" & vbLf)
-            Return Encoding.GetEncoding(1252).GetBytes(pdf.ToString())
+            Return latin.GetBytes(pdf.ToString())
         End Function
 
     End Class

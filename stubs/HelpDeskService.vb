@@ -1,8 +1,6 @@
 ' Stand-in for the bank's help-desk web service and its client proxies (MelleLio.WsHelpDesk.Proxy),
 ' which cannot be had here. Every client works on one in-memory store, seeded from HelpDeskSeed.xml
 ' (embedded in App.dll); OTPs and notices go out through MessageGateway.
-Imports System.Text
-
 Namespace MelleLio.WsHelpDesk.Proxy
 
     Public Module HelpDeskStore
@@ -162,6 +160,10 @@ Namespace MelleLio.WsHelpDesk.Proxy
             Return isConfirm = -1 OrElse CInt(row("isConfirm")) = isConfirm
         End Function
 
+        Private Shared Function BanksOf(ByVal recipientId As Integer) As DataRow()
+            Return Data.Tables("ReceipientsBank").Select("ReceipientID = '" & recipientId & "'")
+        End Function
+
         Private Shared Function OwnerOf(ByVal bank As DataRow) As Integer
             Dim recipient As DataRow = Find("Receipient", "Id", bank("ReceipientID"))
             Return If(recipient Is Nothing, 0, CInt(recipient("LoginID")))
@@ -190,14 +192,14 @@ Namespace MelleLio.WsHelpDesk.Proxy
                         End If
                         Fill(row, values, "CompayName", "FName", "LName", "DOB", "Gender", "Country", "City", "Address", "Phone", "Email", "IDType", "IDNumber", "RelationShip", "Description")
                         row("RecName") = If(values("CompayName") <> String.Empty, values("CompayName"), (values("FName") & " " & values("LName")).Trim())
-                        For Each bank As DataRow In Data.Tables("ReceipientsBank").Select("ReceipientID = '" & id & "'")
+                        For Each bank As DataRow In BanksOf(id)
                             bank("RecName") = row("RecName")
                         Next
                     Case "2"
                         row("isConfirm") = "1"
                         row("Status") = "Confirmed"
                     Case "3"
-                        For Each bank As DataRow In Data.Tables("ReceipientsBank").Select("ReceipientID = '" & id & "'")
+                        For Each bank As DataRow In BanksOf(id)
                             bank.Delete()
                         Next
                         row.Delete()

@@ -47,9 +47,7 @@ Public Class RuleTests
         page.Click("uxNextBank", "uxIBANBank", "")
         Assert.Equal("IBAN is required in Germany.<br>Branch Code is required in Germany.<br>Branch Name is required in Germany.<br>", page.Message())
         ChooseAccount(page, "GB29 0001 0000 1001")
-        page.Click("uxNextSender", "uxToAmount", "10", "uxToCurrency", "GBP", "uxSendingReason", "OTH")
-        page.Change("uxRecipient", recipientId)
-        page.Change("uxRecipientBank", page.Options("uxRecipientBank").Last()).Click("uxNextReceiver")
+        ToBankView(page, recipientId, "10", "GBP", "OTH")
         page.Click("uxNextBank", "uxBranchCode", "100")
         Assert.Equal("Sending reason OTHER can not be used for Germany", page.Message())
     End Sub

@@ -47,8 +47,8 @@ Public Module Steps
     End Sub
 
     ''' <summary>From the account to the bank view: amount, currency and reason, then recipient and bank.</summary>
-    Public Sub ToBankView(ByVal page As PageBrowser, ByVal recipientId As String, ByVal amount As String, ByVal currency As String)
-        page.Click("uxNextSender", "uxToAmount", amount, "uxToCurrency", currency, "uxSendingReason", "FAM")
+    Public Sub ToBankView(ByVal page As PageBrowser, ByVal recipientId As String, ByVal amount As String, ByVal currency As String, Optional ByVal reason As String = "FAM")
+        page.Click("uxNextSender", "uxToAmount", amount, "uxToCurrency", currency, "uxSendingReason", reason)
         page.Change("uxRecipient", recipientId)
         page.Change("uxRecipientBank", page.Options("uxRecipientBank").Last())
         page.Click("uxNextReceiver")
