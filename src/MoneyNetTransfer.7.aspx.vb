@@ -198,6 +198,7 @@ Partial Class MoneyNetTransfer
     End Sub
 
     Private Sub uxModifyBank_RowCommand(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewCommandEventArgs) Handles uxModifyBank.RowCommand
+        If e.CommandName = "Page" Then Return
 
         Try
             ' If the master page has no "uxMessageBoardDiv", FindControl returns Nothing and the
@@ -324,6 +325,7 @@ Partial Class MoneyNetTransfer
     End Sub
 
     Private Sub uxModifyRec_RowCommand(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewCommandEventArgs) Handles uxModifyRec.RowCommand
+        If e.CommandName = "Page" Then Return
 
         Try
             Master.FindControl("uxMessageBoardDiv").Visible = False
@@ -469,6 +471,7 @@ Partial Class MoneyNetTransfer
     End Sub
 
     Private Sub uxDeleteReceipientGrid_RowCommand(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewCommandEventArgs) Handles uxDeleteReceipientGrid.RowCommand
+        If e.CommandName = "Page" Then Return
         Try
             Dim objProxy As New Proxy.MoneyNetClient
             ' The row's id goes into the hidden field before the XML is built;
@@ -494,6 +497,7 @@ Partial Class MoneyNetTransfer
     End Sub
 
     Private Sub uxDeleteReceipientBankGrid_RowCommand(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewCommandEventArgs) Handles uxDeleteReceipientBankGrid.RowCommand
+        If e.CommandName = "Page" Then Return
         Try
             Dim objProxy As New Proxy.MoneyNetClient
             ' Stored before GenerateXMLForRecipientBank runs, mirroring recipient deletion.

@@ -123,6 +123,23 @@ Public Class RuleTests
     End Sub
 
     <Fact>
+    Public Sub GridPagers_OnlyPageTheRecipientAndBankGrids()
+        Dim page As New PageBrowser()
+        For i As Integer = 1 To 11
+            AddBank(page, AddRecipient(page, Unique("Berg")), Unique("Bank "))
+        Next
+        Dim recipients As Integer = page.Options("uxbankrecipient").Count
+        For Each view As String() In {({"uxManageReceipient", "uxModifyRec", "uxRegRecipient", "uxReceiverLname"}), ({"uxManageReceipientBank", "uxModifyBank", "uxBankRegister", "uxbankbankName"}),
+                                      ({"uxDeleteReceipient", "uxDeleteReceipientGrid"}), ({"uxDeleteReceipientBank", "uxDeleteReceipientBankGrid"})}
+            page.Open().Choose(view(0)).PostBack(PageBrowser.Prefix & view(1), "Page$2")
+            Assert.Null(page.Message())
+            Assert.Contains(view(1) & "&#39;,&#39;Page$1&#39;)", page.Html)
+            If view.Length > 2 Then Assert.Equal({"Register", ""}, {page.Value(view(2)), page.Value(view(3))})
+        Next
+        Assert.Equal(recipients, page.Open().Choose("uxManageReceipientBank").Options("uxbankrecipient").Count)
+    End Sub
+
+    <Fact>
     Public Sub AccountsGrid_ShowsAndHidesBalanceAndPagesToTheSixthAccount()
         Dim page As New PageBrowser()
         page.Open().Choose("uxMakePayment")
