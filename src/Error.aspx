@@ -1,10 +1,10 @@
-<%@ Page Language="C#" %>
+<%@ Page Inherits="ErrorPage" %>
 <!DOCTYPE html>
 <html>
 <head><title>Error</title></head>
 <body>
     <h3>An error occurred</h3>
-    <p><%= Server.HtmlEncode(Request.QueryString["id"]) %></p>
+    <p><asp:Literal ID="uxErrorId" runat="server" /></p>
     <p><a href="MoneyNetTransfer.aspx">Back to International Wire Transfer</a></p>
 </body>
 </html>
