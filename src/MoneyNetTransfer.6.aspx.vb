@@ -372,7 +372,14 @@ Partial Class MoneyNetTransfer
     End Sub
 
 
+    Private Sub uxConfirmRecipientBankGrid_PageIndexChanging(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewPageEventArgs) Handles uxConfirmRecipientBankGrid.PageIndexChanging
+        ' Set the new page before rebinding the chosen recipient's banks.
+        uxConfirmRecipientBankGrid.PageIndex = e.NewPageIndex
+        uxConfBankRec_SelectedIndexChanged(sender, e)
+    End Sub
+
     Protected Sub uxConfirmRecipientBankGrid_RowCommand(ByVal sender As Object, ByVal e As System.Web.UI.WebControls.GridViewCommandEventArgs) Handles uxConfirmRecipientBankGrid.RowCommand
+        If e.CommandName = "Page" Then Return
         Try
 
             uxConfirmRecipientBankList.Visible = False

@@ -125,8 +125,13 @@ Public Class RuleTests
     <Fact>
     Public Sub GridPagers_OnlyPageTheRecipientAndBankGrids()
         Dim page As New PageBrowser()
+        Dim recipientId As String = Nothing
         For i As Integer = 1 To 11
-            AddBank(page, AddRecipient(page, Unique("Berg")), Unique("Bank "))
+            recipientId = AddRecipient(page, Unique("Berg"))
+            AddBank(page, recipientId, Unique("Bank "))
+        Next
+        For i As Integer = 2 To 6
+            AddBank(page, recipientId, "Kasse " & i)
         Next
         Dim recipients As Integer = page.Options("uxbankrecipient").Count
         For Each view As String() In {({"uxManageReceipient", "uxModifyRec", "uxRegRecipient", "uxReceiverLname"}), ({"uxManageReceipientBank", "uxModifyBank", "uxBankRegister", "uxbankbankName"}),
@@ -137,6 +142,11 @@ Public Class RuleTests
             If view.Length > 2 Then Assert.Equal({"Register", ""}, {page.Value(view(2)), page.Value(view(3))})
         Next
         Assert.Equal(recipients, page.Open().Choose("uxManageReceipientBank").Options("uxbankrecipient").Count)
+        page.Open().Choose("uxConfirmReceipientBank").Change("uxConfBankRec", recipientId).PostBack(PageBrowser.Prefix & "uxConfirmRecipientBankGrid", "Page$2")
+        Assert.Null(page.Message())
+        Assert.Contains("uxConfirmRecipientBankGrid&#39;,&#39;Page$1&#39;)", page.Html)
+        Assert.Contains("Kasse 6", page.Text())
+        Assert.False(page.Shows("uxConfirmRecipientBank"))
     End Sub
 
     <Fact>
