@@ -62,11 +62,15 @@ Partial Class MoneyNetTransfer
                                 uxCompanyNameSender.Text = sender_det("sender_company_name").ToString()
                                 uxFNameSender.Text = sender_det("sender_first_name").ToString()
                                 uxLNameSender.Text = sender_det("sender_last_name").ToString()
-                                If Not String.IsNullOrEmpty(sender_det("sender_dob")) Then
+                                If Not String.IsNullOrEmpty(sender_det("sender_dob").ToString()) Then
                                     uxDOB.Text = Convert.ToDateTime(sender_det("sender_dob")).ToString("MMM/dd/yyyy")
+                                Else
+                                    uxDOB.Text = String.Empty
                                 End If
-                                If Not String.IsNullOrEmpty(sender_det("sender_gender")) Then
+                                If Not String.IsNullOrEmpty(sender_det("sender_gender").ToString()) Then
                                     uxGender.SelectedValue = sender_det("sender_gender").ToString()
+                                Else
+                                    uxGender.SelectedValue = 0
                                 End If
 
                                 If Not String.IsNullOrEmpty(sender_det("sender_country").ToString()) Then
@@ -98,7 +102,7 @@ Partial Class MoneyNetTransfer
                 End If
             Next
         Catch ex As Exception
-            Response.Redirect("~/Error.aspx?id=" & Server.UrlEncode("Error from -> pr_b_AccountMNIDetails") & ex.Message & "", True)
+            Response.Redirect("~/Error.aspx?id=" & Server.UrlEncode("Error from -> pr_b_AccountMNIDetails") & Server.UrlEncode(ex.Message) & "", True)
         End Try
     End Sub
 
@@ -134,6 +138,7 @@ Partial Class MoneyNetTransfer
             Dim objAuth As New WsHelpDesk.Proxy.AuthenticationClient
             Dim ds As DataSet
             ds = objAuth.GetHdAccountsAndMenus(SessionHelper.User.UserId, CInt(Session("ParentLoginId")))
+            objAuth.Close()
             uxaccountdetailsGV.DataSource = ds.Tables("Account")
             uxaccountdetailsGV.DataBind()
         Catch ex As Exception
@@ -263,6 +268,7 @@ Partial Class MoneyNetTransfer
             Dim ds As New DataSet
             Dim objMN As New WsHelpDesk.Proxy.MoneyNetClient
             ds = objMN.LoadCurrency()
+            objMN.Close()
             If Not ds Is Nothing Then
                 If ds.Tables(0).Rows.Count > 0 Then
                     Ctrl.Items.Clear()
@@ -282,6 +288,7 @@ Partial Class MoneyNetTransfer
             Dim ds As New DataSet
             Dim objMN As New WsHelpDesk.Proxy.MoneyNetClient
             ds = objMN.LoadCountry()
+            objMN.Close()
             If Not ds Is Nothing Then
                 If ds.Tables(0).Rows.Count > 0 Then
                     Ctrl.Items.Clear()

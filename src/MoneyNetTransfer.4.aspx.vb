@@ -30,6 +30,7 @@ Partial Public Class MoneyNetTransfer
             ' nothing or no tables, the list stays empty and no country is treated as needing an
             ' IBAN.
             ds = proxy.LoadIBANCountries(CType(SessionHelper.User.OrgElementId, Integer))
+            proxy.Close()
             Dim listCountries As New List(Of String)
             If Not ds Is Nothing Then
                 If ds.Tables.Count > 0 Then
@@ -320,7 +321,6 @@ Partial Public Class MoneyNetTransfer
             param.AppendFormat("@p_RefNo : {0} |", Result.Split("|")(1).ToString()) '//RefNo
             param.AppendFormat("@p_TranType : {0} |", 1) '//International Wire Transfer = 1
             param.AppendFormat("@p_Orgelementid : {0} ", Val(ViewState("OrgID"))) '//Org
-            dsReceipt = proxy.GetTransferDetail(param.ToString)
             ' Cleared before the lookup so a failed or empty lookup never leaves the previous
             ' transfer's receipt downloadable.
             ViewState("Receipt") = Nothing
@@ -328,6 +328,8 @@ Partial Public Class MoneyNetTransfer
             uxPayToAccNo.Text = String.Empty
             uxPayStatus.Text = String.Empty
             uxPayAmount.Text = String.Empty
+            dsReceipt = proxy.GetTransferDetail(param.ToString)
+            proxy.Close()
             If Not dsReceipt Is Nothing AndAlso dsReceipt.Tables.Count > 0 AndAlso dsReceipt.Tables(0).Rows.Count > 0 Then
                 uxPayToAccFrom.Text = dsReceipt.Tables(0).Rows(0)("sender_identifier") + " - " + dsReceipt.Tables(0).Rows(0)("sender_name")
                 uxPayToAccNo.Text = dsReceipt.Tables(0).Rows(0)("rec_identifier") + " - " + dsReceipt.Tables(0).Rows(0)("rec_name")
@@ -441,8 +443,10 @@ Partial Public Class MoneyNetTransfer
                         Else
                             uxDOBReceiver.Text = String.Empty
                         End If
-                        If Not String.IsNullOrEmpty(.Item("Gender")) Then
+                        If Not String.IsNullOrEmpty(.Item("Gender").ToString()) Then
                             uxGenderReceiver.SelectedValue = .Item("Gender").ToString()
+                        Else
+                            uxGenderReceiver.SelectedValue = 0
                         End If
                         ' A blank country leaves the previous selection in place rather than
                         ' resetting it.

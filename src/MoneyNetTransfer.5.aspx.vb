@@ -34,7 +34,7 @@ Partial Public Class MoneyNetTransfer
                 If ds.Tables.Count > 0 AndAlso ds.Tables(0).Rows.Count > 0 Then
                     Dim dr As DataRow = Nothing
                     dr = ds.Tables(0).Rows(0)
-                    If (Not IsDBNull(dr("country").ToString())) Then
+                    If (Not IsDBNull(dr("country"))) Then
                         uxCountryBank.SelectedValue = dr("country").ToString()
                     Else
                         uxCountryBank.SelectedValue = 0

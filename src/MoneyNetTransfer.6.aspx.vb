@@ -297,11 +297,13 @@ Partial Class MoneyNetTransfer
                     ' Month abbreviations follow the current culture, so a date renders like
                     ' Mar/05/1990 in English.
                     uxConfReceDOB.Text = Convert.ToDateTime(dr("DOB")).ToString("MMM/dd/yyyy")
+                Else
+                    uxConfReceDOB.Text = String.Empty
                 End If
                 If Not IsDBNull(dr("Gender")) Then
                     uxConfReceGender.SelectedValue = dr("Gender").ToString
                 End If
-                If Not IsDBNull(dr("Country").ToString) Then
+                If Not IsDBNull(dr("Country")) Then
                     ' The country list must be filled before SelectedValue is set, or the value
                     ' has no matching item to select.
                     PopulateCountry(uxConfReceCountry)
@@ -450,13 +452,13 @@ Partial Class MoneyNetTransfer
                             End If
                     End Select
                 Next
-                ' Index is always below 2 here, so this closing tag is always appended.
-                If Index < 2 Then
+                ' An odd number of shown fields leaves the last row open; it is closed here.
+                If Index = 1 Then
                     DivHtml.Append("</Tr>")
                 End If
                 DivHtml.Append("</table>")
                 uxConfirmRecipientBank1.InnerHtml = DivHtml.ToString()
-                If Not IsDBNull(dr("country").ToString) Then
+                If Not IsDBNull(dr("country")) Then
                     PopulateCountry(uxconfrecbankCountry)
                     uxconfrecbankCountry.SelectedValue = dr("country").ToString
                 Else

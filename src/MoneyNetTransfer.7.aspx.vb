@@ -127,6 +127,7 @@ Partial Class MoneyNetTransfer
             objProxy = New Proxy.MoneyNetClient
 
             Dim ixnresult As String = objProxy.SaveRecipientData(GenerateXMLForRecipient(1, 0).ToString())
+            objProxy.Close()
 
             ' Success is a substring test on the returned text. Any other reply is thrown so the
             ' catch shows it as the message.
@@ -171,6 +172,7 @@ Partial Class MoneyNetTransfer
             objProxy = New Proxy.MoneyNetClient
 
             Dim ixnresult As String = objProxy.SaveRecipientBankData(GenerateXMLForRecipientBank(1, 0).ToString())
+            objProxy.Close()
 
             If ixnresult.Contains("SUCCESS") Then
                 ' Same redraw as after recipient confirmation, here for the bank view, so that
@@ -214,6 +216,7 @@ Partial Class MoneyNetTransfer
             ' there. A CommandArgument that is not an integer throws in CType and ends in the
             ' catch.
             ds = objProxy.LoadReceipientsBank(0, CType(e.CommandArgument, Integer), -1, SessionHelper.User.UserId)
+            objProxy.Close()
 
             ' With no table or no row the form is left as it was, and the button keeps its current
             ' caption.
@@ -228,7 +231,7 @@ Partial Class MoneyNetTransfer
                 ' ArgumentOutOfRangeException. The catch then shows the error and leaves the
                 ' remaining fields as they were.
                 uxbankrecipient.SelectedValue = dr("ReceipientID")
-                If Not IsDBNull(dr("country").ToString()) Then
+                If Not IsDBNull(dr("country")) Then
                     uxbankCountry.SelectedValue = dr("country").ToString()
                 Else
                     uxbankCountry.SelectedValue = 0
@@ -336,6 +339,7 @@ Partial Class MoneyNetTransfer
 
             ' The user id is passed first here, unlike LoadReceipientsBank.
             ds = objProxy.LoadReceipient(SessionHelper.User.UserId, CType(e.CommandArgument, Integer), -1)
+            objProxy.Close()
 
             If ds.Tables.Count > 0 AndAlso ds.Tables(0).Rows.Count > 0 Then
 
@@ -376,10 +380,14 @@ Partial Class MoneyNetTransfer
                     ' Formats with the current culture's abbreviated month, e.g. 5 March 1990
                     ' becomes "Mar/05/1990".
                     uxReceiverDOB.Text = Convert.ToDateTime(dr("DOB")).ToString("MMM/dd/yyyy")
+                Else
+                    uxReceiverDOB.Text = String.Empty
                 End If
 
-                If Not String.IsNullOrEmpty(CType(dr("Gender"), String)) Then
+                If Not String.IsNullOrEmpty(dr("Gender").ToString()) Then
                     uxReceiverGender.SelectedValue = dr("Gender").ToString()
+                Else
+                    uxReceiverGender.SelectedValue = 0
                 End If
 
 
@@ -481,6 +489,7 @@ Partial Class MoneyNetTransfer
             ' Deletion passes (0, 1) where confirmation passes (1, 0); the same save call serves
             ' both.
             Dim ixnresult As String = objProxy.SaveRecipientData(GenerateXMLForRecipient(0, 1).ToString())
+            objProxy.Close()
 
             If ixnresult.Contains("SUCCESS") Then
                 uxDeleteReceipient_CheckedChanged(Nothing, Nothing)
@@ -504,6 +513,7 @@ Partial Class MoneyNetTransfer
             uxselectedrecbankid.Value = CType(e.CommandArgument, String)
 
             Dim ixnresult As String = objProxy.SaveRecipientBankData(GenerateXMLForRecipientBank(0, 1).ToString())
+            objProxy.Close()
 
             If ixnresult.Contains("SUCCESS") Then
                 uxDeleteReceipientBank_CheckedChanged(Nothing, Nothing)

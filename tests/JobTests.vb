@@ -40,6 +40,9 @@ Public Class JobTests
         page.Open().Choose("uxManageReceipient")
         page.Click(page.RowButton("uxModifyRec", "Hanna " & name, "uxModify"))
         Assert.Equal("Munich", page.Value("uxReceiverCity"))
+        ' The seed's company recipient has no date of birth and no gender: none is carried over.
+        page.PostBack(PageBrowser.Prefix & "uxModifyRec", "Page$1").Click(page.RowButton("uxModifyRec", "Harbor Supply Co", "uxModify"))
+        Assert.Equal({"Boston", "", "0"}, {page.Value("uxReceiverCity"), page.Value("uxReceiverDOB_uxDate"), page.Value("uxReceiverGender")})
         page.Click("uxCancelRecipient")
         Assert.Equal("", page.Value("uxReceiverCity"))
         Assert.Equal("", page.Value("uxReceiverFname"))

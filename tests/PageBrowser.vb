@@ -55,8 +55,8 @@ Public Class PageBrowser
         Return If(id = "A", Prefix & "A", Prefix & id.Replace("_", "$"))
     End Function
 
-    ''' <summary>The values a browser would send: enabled inputs, checked boxes, selected options.</summary>
-    Private Function FormFields() As Dictionary(Of String, String)
+    ''' <summary>The values a browser would send: enabled inputs, checked boxes, selected options (of disabled lists too, if asked).</summary>
+    Private Function FormFields(Optional ByVal disabledLists As Boolean = False) As Dictionary(Of String, String)
         Dim form As New Dictionary(Of String, String)
         For Each input As Match In Regex.Matches(Html, "<input\b[^>]*>")
             Dim name As String = Attr(input.Value, "name"), type As String = If(Attr(input.Value, "type"), "text")
@@ -65,7 +65,7 @@ Public Class PageBrowser
             form(name) = If(Attr(input.Value, "value"), If(type = "checkbox", "on", ""))
         Next
         For Each sel As Match In Regex.Matches(Html, "<select\b([^>]*)>(.*?)</select>", RegexOptions.Singleline)
-            If sel.Groups(1).Value.Contains("disabled=") Then Continue For
+            If sel.Groups(1).Value.Contains("disabled=") AndAlso Not disabledLists Then Continue For
             Dim opts As MatchCollection = Regex.Matches(sel.Groups(2).Value, "<option( selected=""selected"")? value=""([^""]*)""")
             Dim chosen As Match = opts.Cast(Of Match)().FirstOrDefault(Function(o) o.Groups(1).Success)
             If chosen Is Nothing AndAlso opts.Count > 0 Then chosen = opts(0)
@@ -90,7 +90,7 @@ Public Class PageBrowser
 
     ''' <summary>A text box's value, or a list's selected value.</summary>
     Public Function Value(ByVal id As String) As String
-        Dim form As Dictionary(Of String, String) = FormFields()
+        Dim form As Dictionary(Of String, String) = FormFields(True)
         Dim tag As Match = Regex.Match(Html, "<input\b[^>]*name=""" & Regex.Escape(FullName(id)) & """[^>]*>")
         If tag.Success Then Return If(Attr(tag.Value, "value"), "")
         Return If(form.ContainsKey(FullName(id)), form(FullName(id)), Nothing)

@@ -28,6 +28,9 @@ Public Class RuleTests
         Assert.Equal("Select Recipient.", page.Message())
         page.Change("uxRecipient", recipientId).Click("uxNextReceiver")
         Assert.Equal("Select Recipient Bank.", page.Message())
+        page.Change("uxRecipient", "1")
+        Assert.Equal({"Boston", "0", "1"}, {page.Value("uxCityReceiver"), page.Value("uxGenderReceiver"), page.Options("uxRecipientBank").Last()})
+        page.Change("uxRecipient", recipientId)
         page.Change("uxRecipientBank", page.Options("uxRecipientBank").Last()).Click("uxNextReceiver")
         Assert.Equal("Receiver Phone is required for payouts in THB to THA and HKD to HKG.<br>", page.Message())
         page.Click("uxNextReceiver", "uxPhoneReceiver", "+66 2 123 4567")
@@ -160,9 +163,11 @@ Public Class RuleTests
         page.PostBack(show.Replace("uxShowBalance", "uxHideBalance"), "")
         Assert.Contains("GB29 0001 0000 1001 Current City Branch Show Balance", page.Text())
         Assert.DoesNotContain("1006", page.Text())
-        ChooseAccount(page, "GB29 0001 0000 1006")
+        ' On the same page, 1001's sender details give way to 1006's, which has no date of birth or gender.
+        ChooseAccount(page, "GB29 0001 0000 1001")
+        page.Change(page.RowButton("uxaccountdetailsGV", "GB29 0001 0000 1006", "uxselectrdo"), "uxselectrdo")
         Assert.Contains("GB29 0001 0000 1006 Deposit Harbour Branch", page.Text())
-        Assert.Equal("John", page.Value("uxFNameSender"))
+        Assert.Equal({"John", "", "0"}, {page.Value("uxFNameSender"), page.Value("uxDOB_uxDate"), page.Value("uxGender")})
     End Sub
 
 End Class

@@ -261,7 +261,7 @@ Namespace ASP
         <DebuggerNonUserCode()>
         Private Sub __BuildControl__control7(ByVal style As TableItemStyle)
             style.HorizontalAlign = HorizontalAlign.Left
-            style.CssClass = ".selnora-th"
+            style.CssClass = "selnora-th"
         End Sub
 
         <DebuggerNonUserCode()>
@@ -275,7 +275,7 @@ Namespace ASP
         <DebuggerNonUserCode()>
         Private Sub __BuildControl__control9(ByVal style As TableItemStyle)
             style.HorizontalAlign = HorizontalAlign.Left
-            style.CssClass = ".selnora-th"
+            style.CssClass = "selnora-th"
         End Sub
 
         <DebuggerNonUserCode()>
@@ -296,7 +296,7 @@ Namespace ASP
         <DebuggerNonUserCode()>
         Private Sub __BuildControl__control12(ByVal style As TableItemStyle)
             style.HorizontalAlign = HorizontalAlign.Left
-            style.CssClass = ".selnora-th"
+            style.CssClass = "selnora-th"
         End Sub
 
         <DebuggerNonUserCode()>
@@ -311,7 +311,7 @@ Namespace ASP
         <DebuggerNonUserCode()>
         Private Sub __BuildControl__control14(ByVal style As TableItemStyle)
             style.HorizontalAlign = HorizontalAlign.Left
-            style.CssClass = ".selnora-th"
+            style.CssClass = "selnora-th"
         End Sub
 
         <DebuggerNonUserCode()>
@@ -387,7 +387,7 @@ Namespace ASP
         <DebuggerNonUserCode()>
         Private Sub __BuildControl__control20(ByVal style As TableItemStyle)
             style.HorizontalAlign = HorizontalAlign.Left
-            style.CssClass = ".selnora-th"
+            style.CssClass = "selnora-th"
         End Sub
 
         <DebuggerNonUserCode()>

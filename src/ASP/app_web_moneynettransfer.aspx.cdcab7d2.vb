@@ -71,7 +71,7 @@ Partial Public Class moneynettransfer_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControl__control100(ByVal style As TableItemStyle)
-        style.CssClass = ".selnora-th"
+        style.CssClass = "selnora-th"
         style.HorizontalAlign = HorizontalAlign.Right
     End Sub
 
@@ -92,7 +92,7 @@ Partial Public Class moneynettransfer_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControl__control103(ByVal style As TableItemStyle)
-        style.CssClass = ".selnora-th"
+        style.CssClass = "selnora-th"
         style.HorizontalAlign = HorizontalAlign.Right
     End Sub
 
@@ -148,7 +148,7 @@ Partial Public Class moneynettransfer_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControl__control108(ByVal style As TableItemStyle)
-        style.CssClass = ".selnora-th"
+        style.CssClass = "selnora-th"
         style.HorizontalAlign = HorizontalAlign.Left
     End Sub
 
@@ -448,7 +448,7 @@ Partial Public Class moneynettransfer_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControl__control121(ByVal style As TableItemStyle)
-        style.CssClass = ".selnora-th"
+        style.CssClass = "selnora-th"
         style.HorizontalAlign = HorizontalAlign.Right
     End Sub
 
@@ -500,7 +500,7 @@ Partial Public Class moneynettransfer_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControl__control126(ByVal style As TableItemStyle)
-        style.CssClass = ".selnora-th"
+        style.CssClass = "selnora-th"
         style.HorizontalAlign = HorizontalAlign.Left
     End Sub
 

@@ -471,7 +471,7 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Sub __BuildControl__control138(ByVal __ctrl As TableItemStyle)
-            __ctrl.CssClass = ".selnora-th"
+            __ctrl.CssClass = "selnora-th"
             __ctrl.HorizontalAlign = HorizontalAlign.Right
         End Sub
 
@@ -522,7 +522,7 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Sub __BuildControl__control143(ByVal __ctrl As TableItemStyle)
-            __ctrl.CssClass = ".selnora-th"
+            __ctrl.CssClass = "selnora-th"
             __ctrl.HorizontalAlign = HorizontalAlign.Left
         End Sub
 

@@ -55,7 +55,7 @@ Partial Public Class moneynettransfer_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControl__control147(ByVal __ctrl As TableItemStyle)
-        __ctrl.CssClass = ".selnora-th"
+        __ctrl.CssClass = "selnora-th"
         __ctrl.HorizontalAlign = HorizontalAlign.Right
     End Sub
 
@@ -76,7 +76,7 @@ Partial Public Class moneynettransfer_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControl__control150(ByVal __ctrl As TableItemStyle)
-        __ctrl.CssClass = ".selnora-th"
+        __ctrl.CssClass = "selnora-th"
         __ctrl.HorizontalAlign = HorizontalAlign.Right
     End Sub
 
@@ -97,7 +97,7 @@ Partial Public Class moneynettransfer_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControl__control153(ByVal __ctrl As TableItemStyle)
-        __ctrl.CssClass = ".selnora-th"
+        __ctrl.CssClass = "selnora-th"
         __ctrl.HorizontalAlign = HorizontalAlign.Right
     End Sub
 
@@ -148,7 +148,7 @@ Partial Public Class moneynettransfer_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControl__control158(ByVal __ctrl As TableItemStyle)
-        __ctrl.CssClass = ".selnora-th"
+        __ctrl.CssClass = "selnora-th"
         __ctrl.HorizontalAlign = HorizontalAlign.Left
     End Sub
 

@@ -64,7 +64,7 @@ Namespace ASP
 
         <DebuggerNonUserCode()>
         Private Sub __BuildControl__control66(ByVal style As TableItemStyle)
-            style.CssClass = ".selnora-th"
+            style.CssClass = "selnora-th"
             style.HorizontalAlign = HorizontalAlign.Right
         End Sub
 
@@ -122,7 +122,7 @@ Namespace ASP
 
         <DebuggerNonUserCode()>
         Private Sub __BuildControl__control71(ByVal style As TableItemStyle)
-            style.CssClass = ".selnora-th"
+            style.CssClass = "selnora-th"
             style.HorizontalAlign = HorizontalAlign.Left
         End Sub
 
@@ -297,7 +297,7 @@ Namespace ASP
 
         <DebuggerNonUserCode()>
         Private Sub __BuildControl__control75(ByVal style As TableItemStyle)
-            style.CssClass = ".selnora-th"
+            style.CssClass = "selnora-th"
             style.HorizontalAlign = HorizontalAlign.Right
         End Sub
 
@@ -350,7 +350,7 @@ Namespace ASP
 
         <DebuggerNonUserCode()>
         Private Sub __BuildControl__control80(ByVal style As TableItemStyle)
-            style.CssClass = ".selnora-th"
+            style.CssClass = "selnora-th"
             style.HorizontalAlign = HorizontalAlign.Left
         End Sub
 
