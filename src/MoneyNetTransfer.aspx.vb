@@ -1,3 +1,4 @@
+Imports System.Drawing.Color
 Partial Public Class MoneyNetTransfer
     Inherits System.Web.UI.Page
 

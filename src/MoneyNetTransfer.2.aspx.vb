@@ -1,5 +1,0 @@
-Imports System.Drawing.Color
-Partial Class MoneyNetTransfer
-    Inherits System.Web.UI.Page
-
-End Class
