@@ -16,7 +16,6 @@ Partial Class MoneyNetTransfer
         If (Not Page.IsPostBack) Then
             Try
                 BindAccountGrid()
-                Dim ds As New DataSet
                 Initialize()
                 If Not String.IsNullOrEmpty(Request.Item("Msg")) Then
                     MessageBox.Show(Request.Item("Msg"))
@@ -29,12 +28,12 @@ Partial Class MoneyNetTransfer
 
     Public Sub checked_changed()
         Try
-            Dim ds As New DataSet
+            Dim ds As DataSet
             Dim hd As HiddenField
             For I = 0 To uxaccountdetailsGV.Rows.Count - 1
                 Dim rdo As RadioButton = CType(uxaccountdetailsGV.Rows(I).Cells(0).FindControl("uxselectrdo"), RadioButton)
                 hd = CType(uxaccountdetailsGV.Rows(I).Cells(0).FindControl("hidgridaccountId"), HiddenField)
-                Dim OrgID As Integer = CType(Convert.ToInt64(Convert.ToInt32(uxaccountdetailsGV.DataKeys(I)("OrgElementId"))), Integer)
+                Dim OrgID As Integer = Convert.ToInt32(uxaccountdetailsGV.DataKeys(I)("OrgElementId"))
                 If rdo.Checked Then
                     Dim objMN As New WsHelpDesk.Proxy.MoneyNetClient
                     ds = objMN.LoadSendingReason(OrgID)
@@ -48,7 +47,6 @@ Partial Class MoneyNetTransfer
                             uxSendingReason.DataBind()
                         End If
                     End If
-                    ds = Nothing
                     ds = objMN.LoadSenderDetails(CType(hd.Value, Integer), OrgID, "NEW", 0)
 
                     ViewState.Add("accountId", hd.Value)
@@ -86,7 +84,6 @@ Partial Class MoneyNetTransfer
                             End If
                         End If
                     End If
-                    ds = Nothing
                     ds = objMN.LoadReceipient(SessionHelper.User.UserId, 0, 1)
                     If Not ds Is Nothing Then
                         If ds.Tables(0).Rows.Count > 0 Then
@@ -242,7 +239,7 @@ Partial Class MoneyNetTransfer
                     uxPaymentOTP.Text = String.Empty
                     uxPaymentOTP.Enabled = False
                     uxPaymentOTPSend.Text = "Send OTP"
-                    If IIf(CDbl(Session("IS_TRANPASSWORD_REQUIRED").ToString()) = 0, False, True) Then
+                    If CDbl(Session("IS_TRANPASSWORD_REQUIRED").ToString()) <> 0 Then
                         uxPaymentOTPLoginID.Text = SessionHelper.User.LoginName
                         uxPaymentOTPLoginID.Enabled = False
                         uxPaymentOTPLoginRow.Visible = True
@@ -265,7 +262,7 @@ Partial Class MoneyNetTransfer
 
     Public Sub PopulateCurrency(ByRef Ctrl As DropDownList)
         Try
-            Dim ds As New DataSet
+            Dim ds As DataSet
             Dim objMN As New WsHelpDesk.Proxy.MoneyNetClient
             ds = objMN.LoadCurrency()
             objMN.Close()
@@ -285,7 +282,7 @@ Partial Class MoneyNetTransfer
     End Sub
     Public Sub PopulateCountry(ByRef Ctrl As DropDownList)
         Try
-            Dim ds As New DataSet
+            Dim ds As DataSet
             Dim objMN As New WsHelpDesk.Proxy.MoneyNetClient
             ds = objMN.LoadCountry()
             objMN.Close()

@@ -123,8 +123,7 @@ Partial Class MoneyNetTransfer
             ' own. If no profile password is required, the empty text box value is passed.
             If Not BizGlobalModule.ValidateOTP(SessionHelper.LoggedInClientId, uxConfirmOTP.Text, 6, uxConFirmBenProfilePassword.Text, "", Request, SessionHelper.LoggedInUserId, Session.SessionID) Then Return
 
-            Dim objProxy As Proxy.MoneyNetClient
-            objProxy = New Proxy.MoneyNetClient
+            Dim objProxy As New Proxy.MoneyNetClient
 
             Dim ixnresult As String = objProxy.SaveRecipientData(GenerateXMLForRecipient(1, 0).ToString())
             objProxy.Close()
@@ -168,8 +167,7 @@ Partial Class MoneyNetTransfer
 
             If Not BizGlobalModule.ValidateOTP(SessionHelper.LoggedInClientId, uxConfirmRecipientOTP.Text, 6, uxConfirmRecipientProfilePass.Text, "", Request, SessionHelper.LoggedInUserId, Session.SessionID) Then Return
 
-            Dim objProxy As Proxy.MoneyNetClient
-            objProxy = New Proxy.MoneyNetClient
+            Dim objProxy As New Proxy.MoneyNetClient
 
             Dim ixnresult As String = objProxy.SaveRecipientBankData(GenerateXMLForRecipientBank(1, 0).ToString())
             objProxy.Close()
@@ -208,14 +206,10 @@ Partial Class MoneyNetTransfer
             Master.FindControl("uxMessageBoardDiv").Visible = False
             Dim objProxy As New Proxy.MoneyNetClient
 
-
-            Dim ds As DataSet
-
-
             ' Argument order differs from LoadReceipient: the user id comes last here and first
             ' there. A CommandArgument that is not an integer throws in CType and ends in the
             ' catch.
-            ds = objProxy.LoadReceipientsBank(0, CType(e.CommandArgument, Integer), -1, SessionHelper.User.UserId)
+            Dim ds As DataSet = objProxy.LoadReceipientsBank(0, CType(e.CommandArgument, Integer), -1, SessionHelper.User.UserId)
             objProxy.Close()
 
             ' With no table or no row the form is left as it was, and the button keeps its current
@@ -334,11 +328,8 @@ Partial Class MoneyNetTransfer
             Master.FindControl("uxMessageBoardDiv").Visible = False
             Dim objProxy As New Proxy.MoneyNetClient
 
-            Dim ds As DataSet
-
-
             ' The user id is passed first here, unlike LoadReceipientsBank.
-            ds = objProxy.LoadReceipient(SessionHelper.User.UserId, CType(e.CommandArgument, Integer), -1)
+            Dim ds As DataSet = objProxy.LoadReceipient(SessionHelper.User.UserId, CType(e.CommandArgument, Integer), -1)
             objProxy.Close()
 
             If ds.Tables.Count > 0 AndAlso ds.Tables(0).Rows.Count > 0 Then
@@ -543,10 +534,9 @@ Partial Class MoneyNetTransfer
 
     Private Sub uxPaymentOTPSend_Click(ByVal sender As Object, ByVal e As EventArgs) Handles uxPaymentOTPSend.Click
 
-        Const Mode As Integer = 7
-        SendOTP(Mode)
-        ' Payment OTP uses its own mode and the same caption-as-state rule. Nothing in this page
-        ' validates it.
+        SendOTP(PaymentOTPType.InternationalTransfer)
+        ' Payment OTP uses the same caption-as-state rule; ValidateDetails checks it with the same
+        ' mode.
         If Not UCase(uxPaymentOTPSend.Text).Contains("RESEND") Then
             uxPaymentOTPSend.Text = "Resend OTP"
             uxPaymentOTP.Enabled = True
@@ -557,7 +547,7 @@ Partial Class MoneyNetTransfer
     Private Sub TransferReport(ByVal RefID As Integer, ByVal TranType As Integer, ByVal Orgelementid As Integer)
 
         Try
-            Dim ds As New DataSet
+            Dim ds As DataSet
             Dim ProxyTransfer As New Proxy.FundTransferClient
             Dim builder As New Text.StringBuilder
 

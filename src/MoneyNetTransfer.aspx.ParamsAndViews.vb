@@ -28,12 +28,9 @@ Partial Public Class MoneyNetTransfer
                 uxBranchCity.Text = String.Empty
             Else
                 Dim client As New MoneyNetClient
-                Dim ds As DataSet = Nothing
-
-                ds = client.LoadReceipientsBank(uxRecipient.SelectedValue, uxRecipientBank.SelectedValue, 1, SessionHelper.User.UserId)
+                Dim ds As DataSet = client.LoadReceipientsBank(uxRecipient.SelectedValue, uxRecipientBank.SelectedValue, 1, SessionHelper.User.UserId)
                 If ds.Tables.Count > 0 AndAlso ds.Tables(0).Rows.Count > 0 Then
-                    Dim dr As DataRow = Nothing
-                    dr = ds.Tables(0).Rows(0)
+                    Dim dr As DataRow = ds.Tables(0).Rows(0)
                     If (Not IsDBNull(dr("country"))) Then
                         uxCountryBank.SelectedValue = dr("country").ToString()
                     Else
@@ -484,9 +481,7 @@ Partial Public Class MoneyNetTransfer
             ManageRecipient()
 
             Dim client As New MoneyNetClient
-            Dim ds As DataSet = Nothing
-
-            ds = client.LoadReceipient(SessionHelper.User.UserId, 0, 0)
+            Dim ds As DataSet = client.LoadReceipient(SessionHelper.User.UserId, 0, 0)
 
             If ds.Tables.Count > 0 AndAlso ds.Tables(0).Rows.Count > 0 Then
                 uxConfirmRecipientGrid.DataSource = ds

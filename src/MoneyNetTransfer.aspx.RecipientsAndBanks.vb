@@ -79,7 +79,7 @@ Partial Class MoneyNetTransfer
 
     Private Sub uxCancelRecipient_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles uxCancelRecipient.Click
         Try
-            PageHelper.ResetControls(0, _
+            PageHelper.ResetControls(eControlState.Value, _
                                      uxReceiverID, _
                                      uxReceiverIDType, _
                                      uxReceiverCompany, _
@@ -109,7 +109,7 @@ Partial Class MoneyNetTransfer
     End Sub
     Private Sub uxbankCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles uxbankCancel.Click
         Try
-            PageHelper.ResetControls(0, _
+            PageHelper.ResetControls(eControlState.Value, _
                                      uxbankbankName, _
                                      uxbankCity, _
                                      uxBankAddress, _
@@ -151,7 +151,7 @@ Partial Class MoneyNetTransfer
                     ' A new save replies "SUCCESS|<id>", so "SUCCESS|42" shows Recipient ID [42].
                     ' A success reply without a "|" makes index 1 throw, and the catch below shows
                     ' that error instead.
-                    UserControls.MessageBox.Show("Recipient saved successfully. Recipient ID [" & desc.Split("|")(1).ToString() & "]")
+                    UserControls.MessageBox.Show("Recipient saved successfully. Recipient ID [" & desc.Split("|")(1) & "]")
                 End If
                 ' The form is cleared and the grid reloaded only after a successful save; on
                 ' failure the user's input stays for correction.
@@ -180,7 +180,7 @@ Partial Class MoneyNetTransfer
                 Else
                     ' Same "SUCCESS|<id>" reply shape as the recipient save; a reply without "|"
                     ' throws and is shown by the catch.
-                    UserControls.MessageBox.Show("Recipient Bank saved successfully. Recipient ID [" & desc.Split("|")(1).ToString() & "]")
+                    UserControls.MessageBox.Show("Recipient Bank saved successfully. Recipient ID [" & desc.Split("|")(1) & "]")
                 End If
                 uxbankCancel_Click(Nothing, Nothing)
             Else

@@ -29,7 +29,7 @@ Partial Public Class MoneyNetTransfer
             ' Fetched on every call, even for cases that never read it. When the service returns
             ' nothing or no tables, the list stays empty and no country is treated as needing an
             ' IBAN.
-            ds = proxy.LoadIBANCountries(CType(SessionHelper.User.OrgElementId, Integer))
+            ds = proxy.LoadIBANCountries(SessionHelper.User.OrgElementId)
             proxy.Close()
             Dim listCountries As New List(Of String)
             If Not ds Is Nothing Then
@@ -239,7 +239,7 @@ Partial Public Class MoneyNetTransfer
                         ' A missing session value throws here, and the exception is rethrown to
                         ' the caller. Text that is not a number also makes CDbl throw; any
                         ' non-zero number makes the transaction password mandatory.
-                        Dim blnchkISTransPwdFld As Boolean = IIf(CDbl(Session("IS_TRANPASSWORD_REQUIRED").ToString) = 0, False, True)
+                        Dim blnchkISTransPwdFld As Boolean = CDbl(Session("IS_TRANPASSWORD_REQUIRED").ToString) <> 0
                         If (blnchkISTransPwdFld) AndAlso uxPaymentOTPPass.Text = String.Empty Then
                             Pelravia.UserControls.MessageBox.Show("Please Enter Transaction password for International Wire Transfer", Pelravia.UserControls.MessageBox.eMessageType.Error)
                             Return True
@@ -314,11 +314,11 @@ Partial Public Class MoneyNetTransfer
             ' The save result must hold at least one "|", and the field after the first one is the
             ' client transaction ID. For example, "SUCCESS|48213" gives 48213; with no "|" the
             ' index throws and the catch below shows its message.
-            MessageBox.Show("Transaction saved successfully. Client Transaction ID [" + Result.Split("|")(1).ToString() + "]", MessageBox.eMessageType.Information)
-            Dim dsReceipt As New DataSet
+            MessageBox.Show("Transaction saved successfully. Client Transaction ID [" + Result.Split("|")(1) + "]", MessageBox.eMessageType.Information)
+            Dim dsReceipt As DataSet
             Dim proxy As New MelleLio.WsHelpDesk.Proxy.FundTransferClient
             Dim param As New StringBuilder
-            param.AppendFormat("@p_RefNo : {0} |", Result.Split("|")(1).ToString()) '//RefNo
+            param.AppendFormat("@p_RefNo : {0} |", Result.Split("|")(1)) '//RefNo
             param.AppendFormat("@p_TranType : {0} |", 1) '//International Wire Transfer = 1
             param.AppendFormat("@p_Orgelementid : {0} ", Val(ViewState("OrgID"))) '//Org
             ' Cleared before the lookup so a failed or empty lookup never leaves the previous
@@ -403,10 +403,8 @@ Partial Public Class MoneyNetTransfer
                 uxDescriptionReceiver.Text = String.Empty
             Else
                 Dim proxyRecipient As New MelleLio.WsHelpDesk.Proxy.MoneyNetClient
-                Dim ds As DataSet = Nothing
-
                 '' Load Receipent
-                ds = proxyRecipient.LoadReceipient(SessionHelper.User.UserId, uxRecipient.SelectedValue, 1)
+                Dim ds As DataSet = proxyRecipient.LoadReceipient(SessionHelper.User.UserId, uxRecipient.SelectedValue, 1)
                 ' The service must return a DataSet here; Nothing throws and the catch shows the
                 ' error.
                 If ds.Tables.Count > 0 AndAlso ds.Tables(0).Rows.Count > 0 Then
@@ -482,7 +480,6 @@ Partial Public Class MoneyNetTransfer
                 End If
 
                 '' Load Recipent Bank
-                ds = Nothing
                 ds = proxyRecipient.LoadReceipientsBank(uxRecipient.SelectedValue, 0, 1, SessionHelper.User.UserId)
                 If Not ds Is Nothing Then
                     ' Expects at least one table. When the recipient has no banks, the list keeps

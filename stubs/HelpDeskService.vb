@@ -325,7 +325,7 @@ Namespace MelleLio.WsHelpDesk.Proxy
             Return "OTP has been sent to your registered mobile number."
         End Function
 
-        ''' <summary>Checks the code once, and the password when given (transaction password for mode 7, else profile password).</summary>
+        ''' <summary>Checks the code once, and the password when given (transaction password for the international transfer's mode, else profile password).</summary>
         Public Function ValidateOTP(ByVal clientId As Integer, ByVal otp As String, ByVal mode As Integer, ByVal password As String) As String
             EnsureOpen()
             Dim user As DataRow = FindUser("ClientId", clientId)
@@ -333,7 +333,7 @@ Namespace MelleLio.WsHelpDesk.Proxy
             SyncLock Otps
                 Dim code As String = Nothing
                 If user Is Nothing OrElse Not Otps.TryGetValue(key, code) OrElse code <> otp Then Return "Invalid or expired OTP."
-                If password <> String.Empty AndAlso password <> user(If(mode = 7, "TransactionPassword", "ProfilePassword")).ToString() Then Return "Invalid password."
+                If password <> String.Empty AndAlso password <> user(If(mode = Pelravia.Bank.PaymentOTPType.InternationalTransfer, "TransactionPassword", "ProfilePassword")).ToString() Then Return "Invalid password."
                 Otps.Remove(key)
             End SyncLock
             Return "SUCCESS"
