@@ -125,19 +125,19 @@ Partial Class MoneyNetTransfer
 
             Dim objProxy As New Proxy.MoneyNetClient
 
-            Dim ixnresult As String = objProxy.SaveRecipientData(GenerateXMLForRecipient(1, 0).ToString())
+            Dim result As String = objProxy.SaveRecipientData(GenerateParamsForRecipient(1, 0).ToString())
             objProxy.Close()
 
             ' Success is a substring test on the returned text. Any other reply is thrown so the
             ' catch shows it as the message.
-            If ixnresult.Contains("SUCCESS") Then
+            If result.Contains("SUCCESS") Then
                 ' Reuses the radio button handler with no sender or arguments to redraw the view,
                 ' so that handler must not read either one.
                 uxConfirmReceipient_CheckedChanged(Nothing, Nothing)
                 MessageBox.Show("Recipient/Beneficiary confirmed successfully.", MessageBox.eMessageType.Information)
 
             Else
-                Throw New ApplicationException(ixnresult)
+                Throw New ApplicationException(result)
             End If
 
         Catch ex As Exception
@@ -169,17 +169,17 @@ Partial Class MoneyNetTransfer
 
             Dim objProxy As New Proxy.MoneyNetClient
 
-            Dim ixnresult As String = objProxy.SaveRecipientBankData(GenerateXMLForRecipientBank(1, 0).ToString())
+            Dim result As String = objProxy.SaveRecipientBankData(GenerateParamsForRecipientBank(1, 0).ToString())
             objProxy.Close()
 
-            If ixnresult.Contains("SUCCESS") Then
+            If result.Contains("SUCCESS") Then
                 ' Same redraw as after recipient confirmation, here for the bank view, so that
                 ' handler must also ignore its arguments.
                 uxConfirmReceipientBank_CheckedChanged(Nothing, Nothing)
                 MessageBox.Show("Recipient/Beneficiary Bank confirmed successfully.", MessageBox.eMessageType.Information)
 
             Else
-                Throw New ApplicationException(ixnresult)
+                Throw New ApplicationException(result)
             End If
 
         Catch ex As Exception
@@ -473,22 +473,22 @@ Partial Class MoneyNetTransfer
         If e.CommandName = "Page" Then Return
         Try
             Dim objProxy As New Proxy.MoneyNetClient
-            ' The row's id goes into the hidden field before the XML is built;
-            ' GenerateXMLForRecipient is not handed the id directly.
+            ' The row's id goes into the hidden field before the parameters are built;
+            ' GenerateParamsForRecipient is not handed the id directly.
             uxselectedRecipient.Value = CType(e.CommandArgument, String)
 
             ' Deletion passes (0, 1) where confirmation passes (1, 0); the same save call serves
             ' both.
-            Dim ixnresult As String = objProxy.SaveRecipientData(GenerateXMLForRecipient(0, 1).ToString())
+            Dim result As String = objProxy.SaveRecipientData(GenerateParamsForRecipient(0, 1).ToString())
             objProxy.Close()
 
-            If ixnresult.Contains("SUCCESS") Then
+            If result.Contains("SUCCESS") Then
                 uxDeleteReceipient_CheckedChanged(Nothing, Nothing)
                 MessageBox.Show("Recipient Deleted successfully")
             Else
                 ' In Visual Basic "\n" is two literal characters, not a newline. This turns the
                 ' two-character markers in the reply into HTML line breaks.
-                MessageBox.Show(ixnresult.Replace("\n", "<br>"))
+                MessageBox.Show(result.Replace("\n", "<br>"))
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, MessageBox.eMessageType.Error)
@@ -500,18 +500,18 @@ Partial Class MoneyNetTransfer
         If e.CommandName = "Page" Then Return
         Try
             Dim objProxy As New Proxy.MoneyNetClient
-            ' Stored before GenerateXMLForRecipientBank runs, mirroring recipient deletion.
+            ' Stored before GenerateParamsForRecipientBank runs, mirroring recipient deletion.
             uxselectedrecbankid.Value = CType(e.CommandArgument, String)
 
-            Dim ixnresult As String = objProxy.SaveRecipientBankData(GenerateXMLForRecipientBank(0, 1).ToString())
+            Dim result As String = objProxy.SaveRecipientBankData(GenerateParamsForRecipientBank(0, 1).ToString())
             objProxy.Close()
 
-            If ixnresult.Contains("SUCCESS") Then
+            If result.Contains("SUCCESS") Then
                 uxDeleteReceipientBank_CheckedChanged(Nothing, Nothing)
                 MessageBox.Show("Recipient Bank Deleted successfully")
             Else
                 ' Same literal "\n" to "<br>" conversion as for recipient deletion.
-                MessageBox.Show(ixnresult.Replace("\n", "<br>"))
+                MessageBox.Show(result.Replace("\n", "<br>"))
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, MessageBox.eMessageType.Error)

@@ -117,109 +117,109 @@ Partial Public Class MoneyNetTransfer
     End Sub
 
 
-    Private Function GenerateXMLForValidation() As StringBuilder
+    Private Function GenerateParamsForValidation() As StringBuilder
         Try
-            Dim strXML As StringBuilder = New StringBuilder()
-            strXML.AppendFormat("@p_sender_id : {0} |", uxIDSender.Text)
-            strXML.AppendFormat("@p_sender_id_type : {0} |", uxIdTypeSender.Text)
-            strXML.AppendFormat("@p_sender_company_name : {0} |", uxCompanyNameSender.Text)
-            strXML.AppendFormat("@p_sender_first_name : {0} |", uxFNameSender.Text)
-            strXML.AppendFormat("@p_sender_last_name : {0} |", uxLNameSender.Text)
-            strXML.AppendFormat("@p_sender_gender : {0} |", uxGender.SelectedValue)
-            strXML.AppendFormat("@p_sender_address : {0} |", uxAddress.Text)
-            strXML.AppendFormat("@p_sender_city : {0} |", uxCity.Text)
+            Dim strParams As StringBuilder = New StringBuilder()
+            strParams.AppendFormat("@p_sender_id : {0} |", uxIDSender.Text)
+            strParams.AppendFormat("@p_sender_id_type : {0} |", uxIdTypeSender.Text)
+            strParams.AppendFormat("@p_sender_company_name : {0} |", uxCompanyNameSender.Text)
+            strParams.AppendFormat("@p_sender_first_name : {0} |", uxFNameSender.Text)
+            strParams.AppendFormat("@p_sender_last_name : {0} |", uxLNameSender.Text)
+            strParams.AppendFormat("@p_sender_gender : {0} |", uxGender.SelectedValue)
+            strParams.AppendFormat("@p_sender_address : {0} |", uxAddress.Text)
+            strParams.AppendFormat("@p_sender_city : {0} |", uxCity.Text)
             If uxCountry.SelectedIndex = 0 Then
-                strXML.AppendFormat("@p_sender_country : {0} |", DBNull.Value)
+                strParams.AppendFormat("@p_sender_country : {0} |", DBNull.Value)
             Else
-                strXML.AppendFormat("@p_sender_country : {0} |", uxCountry.SelectedValue)
+                strParams.AppendFormat("@p_sender_country : {0} |", uxCountry.SelectedValue)
 
             End If
 
-            strXML.AppendFormat("@p_sender_phone : {0} |", uxPhone.Text)
+            strParams.AppendFormat("@p_sender_phone : {0} |", uxPhone.Text)
             If String.IsNullOrEmpty(uxDOB.Text) Then
-                strXML.AppendFormat("@p_sender_dob : {0} |", DBNull.Value)
+                strParams.AppendFormat("@p_sender_dob : {0} |", DBNull.Value)
             Else
-                strXML.AppendFormat("@p_sender_dob : {0} |", CDate(uxDOB.Text).ToString("dd/MM/yyyy"))
+                strParams.AppendFormat("@p_sender_dob : {0} |", CDate(uxDOB.Text).ToString("dd/MM/yyyy"))
             End If
-            strXML.AppendFormat("@p_sender_email : {0} |", uxEmail.Text)
-            strXML.AppendFormat("@p_sender_post_code : {0} |", uxPostCode.Text)
-            strXML.AppendFormat("@p_sender_description : {0} |", uxDescription.Text)
+            strParams.AppendFormat("@p_sender_email : {0} |", uxEmail.Text)
+            strParams.AppendFormat("@p_sender_post_code : {0} |", uxPostCode.Text)
+            strParams.AppendFormat("@p_sender_description : {0} |", uxDescription.Text)
 
             If String.IsNullOrEmpty(uxFromAmount.Text) Then
-                strXML.AppendFormat("@p_from_amount : {0} |", 0)
+                strParams.AppendFormat("@p_from_amount : {0} |", 0)
             Else
-                strXML.AppendFormat("@p_from_amount : {0} |", Convert.ToDecimal(uxFromAmount.Text))
+                strParams.AppendFormat("@p_from_amount : {0} |", Convert.ToDecimal(uxFromAmount.Text))
             End If
 
-            strXML.AppendFormat("@p_from_currency : {0} |", uxFromCurrency.SelectedValue)
+            strParams.AppendFormat("@p_from_currency : {0} |", uxFromCurrency.SelectedValue)
 
 
             If String.IsNullOrEmpty(uxToAmount.Text) OrElse Convert.ToDecimal(uxToAmount.Text) = 0 Then
-                strXML.AppendFormat("@p_to_amount : {0} |", 0)
+                strParams.AppendFormat("@p_to_amount : {0} |", 0)
             Else
-                strXML.AppendFormat("@p_to_amount : {0} |", Convert.ToDecimal(uxToAmount.Text))
+                strParams.AppendFormat("@p_to_amount : {0} |", Convert.ToDecimal(uxToAmount.Text))
             End If
 
-            strXML.AppendFormat("@p_to_currency : {0} |", uxToCurrency.SelectedValue)
-            strXML.AppendFormat("@p_receiver_id : {0} |", uxIDReceiver.Text)
-            strXML.AppendFormat("@p_receiver_id_type : {0} |", uxIDTypeReceiver.Text)
-            strXML.AppendFormat("@p_receiver_company_name : {0} |", uxCompanyNameReceiver.Text)
-            strXML.AppendFormat("@p_receiver_first_name : {0} |", uxFnameReceiver.Text)
-            strXML.AppendFormat("@p_receiver_last_name : {0} |", uxLnameReceiver.Text)
-            strXML.AppendFormat("@p_receiver_gender : {0} |", uxGenderReceiver.SelectedValue)
-            strXML.AppendFormat("@p_receiver_description : {0} |", uxDescriptionReceiver.Text)
-            strXML.AppendFormat("@p_receiver_address : {0} |", uxAddressReceiver.Text)
-            strXML.AppendFormat("@p_receiver_city : {0} |", uxCityReceiver.Text)
-            strXML.AppendFormat("@p_receiver_country : {0} |", uxCountryReceiver.SelectedValue)
+            strParams.AppendFormat("@p_to_currency : {0} |", uxToCurrency.SelectedValue)
+            strParams.AppendFormat("@p_receiver_id : {0} |", uxIDReceiver.Text)
+            strParams.AppendFormat("@p_receiver_id_type : {0} |", uxIDTypeReceiver.Text)
+            strParams.AppendFormat("@p_receiver_company_name : {0} |", uxCompanyNameReceiver.Text)
+            strParams.AppendFormat("@p_receiver_first_name : {0} |", uxFnameReceiver.Text)
+            strParams.AppendFormat("@p_receiver_last_name : {0} |", uxLnameReceiver.Text)
+            strParams.AppendFormat("@p_receiver_gender : {0} |", uxGenderReceiver.SelectedValue)
+            strParams.AppendFormat("@p_receiver_description : {0} |", uxDescriptionReceiver.Text)
+            strParams.AppendFormat("@p_receiver_address : {0} |", uxAddressReceiver.Text)
+            strParams.AppendFormat("@p_receiver_city : {0} |", uxCityReceiver.Text)
+            strParams.AppendFormat("@p_receiver_country : {0} |", uxCountryReceiver.SelectedValue)
             If (String.IsNullOrEmpty(uxDOBReceiver.Text)) Then
-                strXML.AppendFormat("@p_receiver_dob : {0} |", DBNull.Value)
+                strParams.AppendFormat("@p_receiver_dob : {0} |", DBNull.Value)
             Else
-                strXML.AppendFormat("@p_receiver_dob : {0} |", CDate(uxDOBReceiver.Text).ToString("dd/MM/yyyy"))
+                strParams.AppendFormat("@p_receiver_dob : {0} |", CDate(uxDOBReceiver.Text).ToString("dd/MM/yyyy"))
             End If
 
-            strXML.AppendFormat("@p_receiver_phone : {0} |", uxPhoneReceiver.Text)
-            strXML.AppendFormat("@p_receiver_email : {0} |", uxEmailReceiver.Text)
-            strXML.AppendFormat("@p_receiver_relationship : {0} |", uxReceiverRelation.Text)
-            strXML.AppendFormat("@p_Iban : {0} |", uxIBANBank.Text)
-            strXML.AppendFormat("@p_swift_code : {0} |", uxSwiftCode.Text)
-            strXML.AppendFormat("@p_bank_name : {0} |", uxBankName.Text)
-            strXML.AppendFormat("@p_bank_country : {0} |", uxCountryBank.Text)
-            strXML.AppendFormat("@p_bank_address : {0} |", uxAddressBank.Text)
-            strXML.AppendFormat("@p_bank_city : {0} |", uxCityBank.Text)
-            strXML.AppendFormat("@p_branch_code : {0} |", uxBranchCode.Text)
-            strXML.AppendFormat("@p_branch_name : {0} |", uxBranchName.Text)
-            strXML.AppendFormat("@p_branch_address : {0} |", uxBranchAddr.Text)
-            strXML.AppendFormat("@p_branch_city : {0} |", uxBranchCity.Text)
-            strXML.AppendFormat("@p_account_number : {0} |", uxAccNo.Text)
-            strXML.AppendFormat("@p_account_name : {0} |", uxAccName.Text)
-            strXML.AppendFormat("@p_sending_reason : {0} |", uxSendingReason.SelectedValue)
-            strXML.AppendFormat("@p_Note : {0} |", uxNote.Text)
-            strXML.AppendFormat("@p_OUR : {0} |", 0)
-            strXML.AppendFormat("@p_Express : {0} |", 0)
-            strXML.AppendFormat("@p_moneynet_transaction_id : {0} |", 0)
-            strXML.AppendFormat("@p_client_transaction_id : {0} |", uxClientTrId.Text)
-            strXML.AppendFormat("@p_is_tran_validated : {0} |", False)
-            strXML.AppendFormat("@p_send_res_response : {0} |", DBNull.Value)
-            strXML.AppendFormat("@p_send_res_message : {0} |", DBNull.Value)
-            strXML.AppendFormat("@p_send_res_from_amount : {0} |", 0)
-            strXML.AppendFormat("@p_send_res_from_currency : {0} |", DBNull.Value)
-            strXML.AppendFormat("@p_send_res_to_amount : {0} |", 0)
-            strXML.AppendFormat("@p_send_res_to_currency : {0} |", DBNull.Value)
-            strXML.AppendFormat("@p_send_res_exchange_rate : {0} |", 0)
-            strXML.AppendFormat("@p_send_res_mid_rate : {0} |", 0)
-            strXML.AppendFormat("@p_send_res_fee_amount : {0} |", 0)
-            strXML.AppendFormat("@p_send_res_fee_currency : {0} |", DBNull.Value)
-            strXML.AppendFormat("@p_send_res_date_time : {0} |", DBNull.Value)
-            strXML.AppendFormat("@p_ack_res_response : {0} |", DBNull.Value)
-            strXML.AppendFormat("@p_ack_res_status : {0} |", DBNull.Value)
-            strXML.AppendFormat("@p_ack_res_correspondent : {0} |", DBNull.Value)
-            strXML.AppendFormat("@p_ack_res_message : {0} |", DBNull.Value)
-            strXML.AppendFormat("@p_is_reversal_required : {0} |", False)
-            strXML.AppendFormat("@p_is_reversed : {0} |", False)
-            strXML.AppendFormat("@p_reversal_last_error : {0} |", DBNull.Value)
-            strXML.AppendFormat("@p_debtor_iban : {0} ", uxDebIBAN.Text)
+            strParams.AppendFormat("@p_receiver_phone : {0} |", uxPhoneReceiver.Text)
+            strParams.AppendFormat("@p_receiver_email : {0} |", uxEmailReceiver.Text)
+            strParams.AppendFormat("@p_receiver_relationship : {0} |", uxReceiverRelation.Text)
+            strParams.AppendFormat("@p_Iban : {0} |", uxIBANBank.Text)
+            strParams.AppendFormat("@p_swift_code : {0} |", uxSwiftCode.Text)
+            strParams.AppendFormat("@p_bank_name : {0} |", uxBankName.Text)
+            strParams.AppendFormat("@p_bank_country : {0} |", uxCountryBank.Text)
+            strParams.AppendFormat("@p_bank_address : {0} |", uxAddressBank.Text)
+            strParams.AppendFormat("@p_bank_city : {0} |", uxCityBank.Text)
+            strParams.AppendFormat("@p_branch_code : {0} |", uxBranchCode.Text)
+            strParams.AppendFormat("@p_branch_name : {0} |", uxBranchName.Text)
+            strParams.AppendFormat("@p_branch_address : {0} |", uxBranchAddr.Text)
+            strParams.AppendFormat("@p_branch_city : {0} |", uxBranchCity.Text)
+            strParams.AppendFormat("@p_account_number : {0} |", uxAccNo.Text)
+            strParams.AppendFormat("@p_account_name : {0} |", uxAccName.Text)
+            strParams.AppendFormat("@p_sending_reason : {0} |", uxSendingReason.SelectedValue)
+            strParams.AppendFormat("@p_Note : {0} |", uxNote.Text)
+            strParams.AppendFormat("@p_OUR : {0} |", 0)
+            strParams.AppendFormat("@p_Express : {0} |", 0)
+            strParams.AppendFormat("@p_moneynet_transaction_id : {0} |", 0)
+            strParams.AppendFormat("@p_client_transaction_id : {0} |", uxClientTrId.Text)
+            strParams.AppendFormat("@p_is_tran_validated : {0} |", False)
+            strParams.AppendFormat("@p_send_res_response : {0} |", DBNull.Value)
+            strParams.AppendFormat("@p_send_res_message : {0} |", DBNull.Value)
+            strParams.AppendFormat("@p_send_res_from_amount : {0} |", 0)
+            strParams.AppendFormat("@p_send_res_from_currency : {0} |", DBNull.Value)
+            strParams.AppendFormat("@p_send_res_to_amount : {0} |", 0)
+            strParams.AppendFormat("@p_send_res_to_currency : {0} |", DBNull.Value)
+            strParams.AppendFormat("@p_send_res_exchange_rate : {0} |", 0)
+            strParams.AppendFormat("@p_send_res_mid_rate : {0} |", 0)
+            strParams.AppendFormat("@p_send_res_fee_amount : {0} |", 0)
+            strParams.AppendFormat("@p_send_res_fee_currency : {0} |", DBNull.Value)
+            strParams.AppendFormat("@p_send_res_date_time : {0} |", DBNull.Value)
+            strParams.AppendFormat("@p_ack_res_response : {0} |", DBNull.Value)
+            strParams.AppendFormat("@p_ack_res_status : {0} |", DBNull.Value)
+            strParams.AppendFormat("@p_ack_res_correspondent : {0} |", DBNull.Value)
+            strParams.AppendFormat("@p_ack_res_message : {0} |", DBNull.Value)
+            strParams.AppendFormat("@p_is_reversal_required : {0} |", False)
+            strParams.AppendFormat("@p_is_reversed : {0} |", False)
+            strParams.AppendFormat("@p_reversal_last_error : {0} |", DBNull.Value)
+            strParams.AppendFormat("@p_debtor_iban : {0} ", uxDebIBAN.Text)
 
-            Return strXML
+            Return strParams
 
         Catch ex As Exception
             Throw ex
@@ -227,185 +227,185 @@ Partial Public Class MoneyNetTransfer
     End Function
 
 
-    Private Function GenerateXMLForSave() As StringBuilder
+    Private Function GenerateParamsForSave() As StringBuilder
         Try
-            Dim strXML As StringBuilder = New StringBuilder()
-            strXML.AppendFormat("@p_mniId : {0} |", 0)
-            strXML.AppendFormat("@p_mniDate: {0} |", DateTime.Now.ToShortDateString())
-            strXML.AppendFormat("@p_orgElementId: {0} |", ViewState("OrgID"))
-            strXML.AppendFormat("@p_AccountId: {0} |", ViewState("accountId"))
-            strXML.AppendFormat("@p_sender_id: {0} |", uxIDSender.Text)
-            strXML.AppendFormat("@p_sender_id_type: {0} |", uxIdTypeSender.Text)
-            strXML.AppendFormat("@p_sender_company_name: {0} |", uxCompanyNameSender.Text)
-            strXML.AppendFormat("@p_sender_first_name: {0} |", uxFNameSender.Text)
-            strXML.AppendFormat("@p_sender_last_name: {0} |", uxLNameSender.Text)
-            strXML.AppendFormat("@p_sender_gender: {0} |", uxGender.SelectedValue)
-            strXML.AppendFormat("@p_sender_address: {0} |", uxAddress.Text)
-            strXML.AppendFormat("@p_sender_city: {0} |", uxCity.Text)
+            Dim strParams As StringBuilder = New StringBuilder()
+            strParams.AppendFormat("@p_mniId : {0} |", 0)
+            strParams.AppendFormat("@p_mniDate: {0} |", DateTime.Now.ToShortDateString())
+            strParams.AppendFormat("@p_orgElementId: {0} |", ViewState("OrgID"))
+            strParams.AppendFormat("@p_AccountId: {0} |", ViewState("accountId"))
+            strParams.AppendFormat("@p_sender_id: {0} |", uxIDSender.Text)
+            strParams.AppendFormat("@p_sender_id_type: {0} |", uxIdTypeSender.Text)
+            strParams.AppendFormat("@p_sender_company_name: {0} |", uxCompanyNameSender.Text)
+            strParams.AppendFormat("@p_sender_first_name: {0} |", uxFNameSender.Text)
+            strParams.AppendFormat("@p_sender_last_name: {0} |", uxLNameSender.Text)
+            strParams.AppendFormat("@p_sender_gender: {0} |", uxGender.SelectedValue)
+            strParams.AppendFormat("@p_sender_address: {0} |", uxAddress.Text)
+            strParams.AppendFormat("@p_sender_city: {0} |", uxCity.Text)
             If uxCountry.SelectedIndex = 0 Then
-                strXML.AppendFormat("@p_sender_country: {0} |", DBNull.Value)
+                strParams.AppendFormat("@p_sender_country: {0} |", DBNull.Value)
             Else
-                strXML.AppendFormat("@p_sender_country: {0} |", uxCountry.SelectedValue)
+                strParams.AppendFormat("@p_sender_country: {0} |", uxCountry.SelectedValue)
 
             End If
 
-            strXML.AppendFormat("@p_sender_phone: {0} |", uxPhone.Text)
+            strParams.AppendFormat("@p_sender_phone: {0} |", uxPhone.Text)
             If String.IsNullOrEmpty(uxDOB.Text) Then
-                strXML.AppendFormat("@p_sender_dob: {0} |", DBNull.Value)
+                strParams.AppendFormat("@p_sender_dob: {0} |", DBNull.Value)
             Else
-                strXML.AppendFormat("@p_sender_dob: {0} |", CDate(uxDOB.Text).ToShortDateString())
+                strParams.AppendFormat("@p_sender_dob: {0} |", CDate(uxDOB.Text).ToShortDateString())
             End If
-            strXML.AppendFormat("@p_sender_email: {0} |", uxEmail.Text)
-            strXML.AppendFormat("@p_sender_post_code: {0} |", uxPostCode.Text)
-            strXML.AppendFormat("@p_sender_description: {0} |", uxDescription.Text)
+            strParams.AppendFormat("@p_sender_email: {0} |", uxEmail.Text)
+            strParams.AppendFormat("@p_sender_post_code: {0} |", uxPostCode.Text)
+            strParams.AppendFormat("@p_sender_description: {0} |", uxDescription.Text)
 
             If String.IsNullOrEmpty(uxFromAmount.Text) Then
-                strXML.AppendFormat("@p_from_amount: {0} |", 0)
+                strParams.AppendFormat("@p_from_amount: {0} |", 0)
             Else
-                strXML.AppendFormat("@p_from_amount: {0} |", Convert.ToDecimal(uxFromAmount.Text))
+                strParams.AppendFormat("@p_from_amount: {0} |", Convert.ToDecimal(uxFromAmount.Text))
             End If
 
-            strXML.AppendFormat("@p_from_currency: {0} |", uxFromCurrency.SelectedValue)
+            strParams.AppendFormat("@p_from_currency: {0} |", uxFromCurrency.SelectedValue)
 
             If String.IsNullOrEmpty(uxToAmount.Text) Then
-                strXML.AppendFormat("@p_to_amount: {0} |", 0)
+                strParams.AppendFormat("@p_to_amount: {0} |", 0)
             Else
-                strXML.AppendFormat("@p_to_amount: {0} |", Convert.ToDecimal(uxToAmount.Text))
+                strParams.AppendFormat("@p_to_amount: {0} |", Convert.ToDecimal(uxToAmount.Text))
             End If
 
-            strXML.AppendFormat("@p_to_currency: {0} |", uxToCurrency.SelectedValue)
-            strXML.AppendFormat("@p_receiver_id: {0} |", uxIDReceiver.Text)
-            strXML.AppendFormat("@p_receiver_id_type: {0} |", uxIDTypeReceiver.Text)
-            strXML.AppendFormat("@p_receiver_company_name: {0} |", uxCompanyNameReceiver.Text)
-            strXML.AppendFormat("@p_receiver_first_name: {0} |", uxFnameReceiver.Text)
-            strXML.AppendFormat("@p_receiver_last_name: {0} |", uxLnameReceiver.Text)
-            strXML.AppendFormat("@p_receiver_gender: {0} |", uxGenderReceiver.SelectedValue)
-            strXML.AppendFormat("@p_receiver_description: {0} |", uxDescriptionReceiver.Text)
-            strXML.AppendFormat("@p_receiver_address: {0} |", uxAddressReceiver.Text)
-            strXML.AppendFormat("@p_receiver_city: {0} |", uxCityReceiver.Text)
-            strXML.AppendFormat("@p_receiver_country: {0} |", uxCountryReceiver.SelectedValue)
+            strParams.AppendFormat("@p_to_currency: {0} |", uxToCurrency.SelectedValue)
+            strParams.AppendFormat("@p_receiver_id: {0} |", uxIDReceiver.Text)
+            strParams.AppendFormat("@p_receiver_id_type: {0} |", uxIDTypeReceiver.Text)
+            strParams.AppendFormat("@p_receiver_company_name: {0} |", uxCompanyNameReceiver.Text)
+            strParams.AppendFormat("@p_receiver_first_name: {0} |", uxFnameReceiver.Text)
+            strParams.AppendFormat("@p_receiver_last_name: {0} |", uxLnameReceiver.Text)
+            strParams.AppendFormat("@p_receiver_gender: {0} |", uxGenderReceiver.SelectedValue)
+            strParams.AppendFormat("@p_receiver_description: {0} |", uxDescriptionReceiver.Text)
+            strParams.AppendFormat("@p_receiver_address: {0} |", uxAddressReceiver.Text)
+            strParams.AppendFormat("@p_receiver_city: {0} |", uxCityReceiver.Text)
+            strParams.AppendFormat("@p_receiver_country: {0} |", uxCountryReceiver.SelectedValue)
             If (String.IsNullOrEmpty(uxDOBReceiver.Text)) Then
-                strXML.AppendFormat("@p_receiver_dob: {0} |", DBNull.Value)
+                strParams.AppendFormat("@p_receiver_dob: {0} |", DBNull.Value)
             Else
-                strXML.AppendFormat("@p_receiver_dob: {0} |", CDate(uxDOBReceiver.Text).ToShortDateString())
+                strParams.AppendFormat("@p_receiver_dob: {0} |", CDate(uxDOBReceiver.Text).ToShortDateString())
             End If
 
-            strXML.AppendFormat("@p_receiver_phone: {0} |", uxPhoneReceiver.Text)
-            strXML.AppendFormat("@p_receiver_email: {0} |", uxEmailReceiver.Text)
-            strXML.AppendFormat("@p_receiver_relationship: {0} |", uxReceiverRelation.Text)
-            strXML.AppendFormat("@p_Iban: {0} |", uxIBANBank.Text)
-            strXML.AppendFormat("@p_swift_code: {0} |", uxSwiftCode.Text)
-            strXML.AppendFormat("@p_bank_name: {0} |", uxBankName.Text)
-            strXML.AppendFormat("@p_bank_country: {0} |", uxCountryBank.Text)
-            strXML.AppendFormat("@p_bank_address: {0} |", uxAddressBank.Text)
-            strXML.AppendFormat("@p_bank_city: {0} |", uxCityBank.Text)
-            strXML.AppendFormat("@p_branch_code: {0} |", uxBranchCode.Text)
-            strXML.AppendFormat("@p_branch_name: {0} |", uxBranchName.Text)
-            strXML.AppendFormat("@p_branch_address: {0} |", uxBranchAddr.Text)
-            strXML.AppendFormat("@p_branch_city: {0} |", uxBranchCity.Text)
-            strXML.AppendFormat("@p_account_number: {0} |", uxAccNo.Text)
-            strXML.AppendFormat("@p_account_name: {0} |", uxAccName.Text)
-            strXML.AppendFormat("@p_sending_reason: {0} |", uxSendingReason.SelectedValue)
-            strXML.AppendFormat("@p_Note: {0} |", uxNote.Text)
-            strXML.AppendFormat("@p_OUR: {0} |", 0)
-            strXML.AppendFormat("@p_Express: {0} |", 0)
-            strXML.AppendFormat("@p_moneynet_transaction_id: {0} |", 0)
-            strXML.AppendFormat("@p_client_transaction_id: {0} |", 0)
-            strXML.AppendFormat("@p_is_tran_validated: {0} |", True)
-            strXML.AppendFormat("@p_CreatedBy: {0} |", 1)
-            strXML.AppendFormat("@p_CreatedOn: {0} |", DateTime.Now.ToShortDateString())
-            strXML.AppendFormat("@P_Error: {0} |", String.Empty)
-            strXML.AppendFormat("@P_IBClientId: {0} |", SessionHelper.LoggedInClientId)
-            strXML.AppendFormat("@p_Channel: 2")
-            Return strXML
+            strParams.AppendFormat("@p_receiver_phone: {0} |", uxPhoneReceiver.Text)
+            strParams.AppendFormat("@p_receiver_email: {0} |", uxEmailReceiver.Text)
+            strParams.AppendFormat("@p_receiver_relationship: {0} |", uxReceiverRelation.Text)
+            strParams.AppendFormat("@p_Iban: {0} |", uxIBANBank.Text)
+            strParams.AppendFormat("@p_swift_code: {0} |", uxSwiftCode.Text)
+            strParams.AppendFormat("@p_bank_name: {0} |", uxBankName.Text)
+            strParams.AppendFormat("@p_bank_country: {0} |", uxCountryBank.Text)
+            strParams.AppendFormat("@p_bank_address: {0} |", uxAddressBank.Text)
+            strParams.AppendFormat("@p_bank_city: {0} |", uxCityBank.Text)
+            strParams.AppendFormat("@p_branch_code: {0} |", uxBranchCode.Text)
+            strParams.AppendFormat("@p_branch_name: {0} |", uxBranchName.Text)
+            strParams.AppendFormat("@p_branch_address: {0} |", uxBranchAddr.Text)
+            strParams.AppendFormat("@p_branch_city: {0} |", uxBranchCity.Text)
+            strParams.AppendFormat("@p_account_number: {0} |", uxAccNo.Text)
+            strParams.AppendFormat("@p_account_name: {0} |", uxAccName.Text)
+            strParams.AppendFormat("@p_sending_reason: {0} |", uxSendingReason.SelectedValue)
+            strParams.AppendFormat("@p_Note: {0} |", uxNote.Text)
+            strParams.AppendFormat("@p_OUR: {0} |", 0)
+            strParams.AppendFormat("@p_Express: {0} |", 0)
+            strParams.AppendFormat("@p_moneynet_transaction_id: {0} |", 0)
+            strParams.AppendFormat("@p_client_transaction_id: {0} |", 0)
+            strParams.AppendFormat("@p_is_tran_validated: {0} |", True)
+            strParams.AppendFormat("@p_CreatedBy: {0} |", 1)
+            strParams.AppendFormat("@p_CreatedOn: {0} |", DateTime.Now.ToShortDateString())
+            strParams.AppendFormat("@P_Error: {0} |", String.Empty)
+            strParams.AppendFormat("@P_IBClientId: {0} |", SessionHelper.LoggedInClientId)
+            strParams.AppendFormat("@p_Channel: 2")
+            Return strParams
         Catch ex As Exception
             Throw ex
         End Try
     End Function
 
-    Private Function GenerateXMLForRecipient(Optional ByVal isConfirmation As Integer = 0, Optional ByVal isDeletion As Integer = 0) As StringBuilder
+    Private Function GenerateParamsForRecipient(Optional ByVal isConfirmation As Integer = 0, Optional ByVal isDeletion As Integer = 0) As StringBuilder
         Try
 
-            Dim strXML As StringBuilder = New StringBuilder()
+            Dim strParams As StringBuilder = New StringBuilder()
 
             If isConfirmation Then
-                strXML.AppendFormat("@p_ReceipientID : {0} |", uxselectedRecipient.Value)
-                strXML.AppendFormat("@p_Mode : {0} |", 2)
-                strXML.AppendFormat("@p_Error : {0} |", String.Empty)
-                strXML.AppendFormat("@p_OutId : {0} ", 0)
+                strParams.AppendFormat("@p_ReceipientID : {0} |", uxselectedRecipient.Value)
+                strParams.AppendFormat("@p_Mode : {0} |", 2)
+                strParams.AppendFormat("@p_Error : {0} |", String.Empty)
+                strParams.AppendFormat("@p_OutId : {0} ", 0)
             ElseIf isDeletion Then
-                strXML.AppendFormat("@p_ReceipientID : {0} |", uxselectedRecipient.Value)
-                strXML.AppendFormat("@p_Mode : {0} |", 3)
-                strXML.AppendFormat("@p_Error : {0} ", String.Empty)
+                strParams.AppendFormat("@p_ReceipientID : {0} |", uxselectedRecipient.Value)
+                strParams.AppendFormat("@p_Mode : {0} |", 3)
+                strParams.AppendFormat("@p_Error : {0} ", String.Empty)
             Else
-                strXML.AppendFormat("@p_ReceipientID : {0} |", Val(modifyRecId.Value))
-                strXML.AppendFormat("@p_LoginID : {0} |", SessionHelper.User.UserId)
-                strXML.AppendFormat("@p_Mode : {0} |", 1)
-                strXML.AppendFormat("@p_CompayName : {0} |", uxReceiverCompany.Text)
-                strXML.AppendFormat("@p_FName : {0} |", uxReceiverFname.Text)
-                strXML.AppendFormat("@p_LName : {0} |", uxReceiverLname.Text)
-                strXML.AppendFormat("@p_City : {0} |", uxReceiverCity.Text)
-                strXML.AppendFormat("@p_Address : {0} |", uxReceiverAddress.Text)
-                strXML.AppendFormat("@p_Gender : {0} |", uxReceiverGender.SelectedValue)
-                strXML.AppendFormat("@p_Phone : {0} |", uxReceiverPhone.Text)
-                strXML.AppendFormat("@p_Email : {0} |", uxReceiverEmail.Text)
-                strXML.AppendFormat("@p_Country : {0} |", uxReceiverCountry.SelectedValue)
-                strXML.AppendFormat("@p_IDType : {0} |", uxReceiverIDType.Text)
-                strXML.AppendFormat("@p_IDNumber : {0} |", uxReceiverID.Text)
-                strXML.AppendFormat("@p_RelationShip : {0} |", uxReceiverRel.Text)
+                strParams.AppendFormat("@p_ReceipientID : {0} |", Val(modifyRecId.Value))
+                strParams.AppendFormat("@p_LoginID : {0} |", SessionHelper.User.UserId)
+                strParams.AppendFormat("@p_Mode : {0} |", 1)
+                strParams.AppendFormat("@p_CompayName : {0} |", uxReceiverCompany.Text)
+                strParams.AppendFormat("@p_FName : {0} |", uxReceiverFname.Text)
+                strParams.AppendFormat("@p_LName : {0} |", uxReceiverLname.Text)
+                strParams.AppendFormat("@p_City : {0} |", uxReceiverCity.Text)
+                strParams.AppendFormat("@p_Address : {0} |", uxReceiverAddress.Text)
+                strParams.AppendFormat("@p_Gender : {0} |", uxReceiverGender.SelectedValue)
+                strParams.AppendFormat("@p_Phone : {0} |", uxReceiverPhone.Text)
+                strParams.AppendFormat("@p_Email : {0} |", uxReceiverEmail.Text)
+                strParams.AppendFormat("@p_Country : {0} |", uxReceiverCountry.SelectedValue)
+                strParams.AppendFormat("@p_IDType : {0} |", uxReceiverIDType.Text)
+                strParams.AppendFormat("@p_IDNumber : {0} |", uxReceiverID.Text)
+                strParams.AppendFormat("@p_RelationShip : {0} |", uxReceiverRel.Text)
                 If uxReceiverDOB.Text <> String.Empty Then
-                    strXML.AppendFormat("@p_DOB : {0} |", CDate(uxReceiverDOB.Text).ToShortDateString())
+                    strParams.AppendFormat("@p_DOB : {0} |", CDate(uxReceiverDOB.Text).ToShortDateString())
                 End If
-                strXML.AppendFormat("@p_Description : {0} |", uxReceiverDecription.Text)
+                strParams.AppendFormat("@p_Description : {0} |", uxReceiverDecription.Text)
 
-                strXML.AppendFormat("@p_Error : {0} |", String.Empty)
-                strXML.AppendFormat("@p_OutId : {0} ", 0)
+                strParams.AppendFormat("@p_Error : {0} |", String.Empty)
+                strParams.AppendFormat("@p_OutId : {0} ", 0)
 
             End If
 
-            Return strXML
+            Return strParams
         Catch ex As Exception
             Throw ex
         End Try
     End Function
 
-    Private Function GenerateXMLForRecipientBank(Optional ByVal isConfirmation As Integer = 0, Optional ByVal isDeletion As Integer = 0) As StringBuilder
+    Private Function GenerateParamsForRecipientBank(Optional ByVal isConfirmation As Integer = 0, Optional ByVal isDeletion As Integer = 0) As StringBuilder
         Try
 
-            Dim strXML As StringBuilder = New StringBuilder()
+            Dim strParams As StringBuilder = New StringBuilder()
 
 
             If isConfirmation Then
 
-                strXML.AppendFormat("@p_ReceipientBankID : {0} |", uxselectedrecbankid.Value)
-                strXML.AppendFormat("@p_Mode : {0} |", 2)
-                strXML.AppendFormat("@p_Error : {0} |", String.Empty)
-                strXML.AppendFormat("@p_OutId : {0} ", 0)
+                strParams.AppendFormat("@p_ReceipientBankID : {0} |", uxselectedrecbankid.Value)
+                strParams.AppendFormat("@p_Mode : {0} |", 2)
+                strParams.AppendFormat("@p_Error : {0} |", String.Empty)
+                strParams.AppendFormat("@p_OutId : {0} ", 0)
             ElseIf isDeletion Then
 
-                strXML.AppendFormat("@p_ReceipientBankID : {0} |", uxselectedrecbankid.Value)
-                strXML.AppendFormat("@p_Mode : {0} |", 3)
-                strXML.AppendFormat("@p_Error : {0} ", String.Empty)
+                strParams.AppendFormat("@p_ReceipientBankID : {0} |", uxselectedrecbankid.Value)
+                strParams.AppendFormat("@p_Mode : {0} |", 3)
+                strParams.AppendFormat("@p_Error : {0} ", String.Empty)
             Else
-                strXML.AppendFormat("@p_ReceipientBankID : {0} |", Val(uxmodifyBankId.Value))
-                strXML.AppendFormat("@p_ReceipientID : {0} |", uxbankrecipient.SelectedValue)
-                strXML.AppendFormat("@p_Mode : {0} |", 1)
-                strXML.AppendFormat("@p_BankName : {0} |", uxbankbankName.Text)
-                strXML.AppendFormat("@p_BranchCode : {0} |", uxBankBranchCode.Text)
-                strXML.AppendFormat("@p_BranchName : {0} |", uxBankBranchName.Text)
-                strXML.AppendFormat("@p_City : {0} |", uxbankCity.Text)
-                strXML.AppendFormat("@p_Address : {0} |", uxBankAddress.Text)
-                strXML.AppendFormat("@p_Country : {0} |", uxbankCountry.SelectedValue)
-                strXML.AppendFormat("@p_SwiftCode : {0} |", uxBankSwiftCode.Text)
-                strXML.AppendFormat("@p_IBAN : {0} |", uxBankIBAN.Text)
-                strXML.AppendFormat("@p_AccountNumber : {0} |", uxBankAccNo.Text)
-                strXML.AppendFormat("@p_AccountName : {0} |", uxBankAccName.Text)
-                strXML.AppendFormat("@p_BranchAddress : {0} |", uxbankbranchAddress.Text)
-                strXML.AppendFormat("@p_BranchCity : {0} |", uxbankbranchCity.Text)
-                strXML.AppendFormat("@p_Error : {0} |", String.Empty)
-                strXML.AppendFormat("@p_OutId : {0} ", 0)
+                strParams.AppendFormat("@p_ReceipientBankID : {0} |", Val(uxmodifyBankId.Value))
+                strParams.AppendFormat("@p_ReceipientID : {0} |", uxbankrecipient.SelectedValue)
+                strParams.AppendFormat("@p_Mode : {0} |", 1)
+                strParams.AppendFormat("@p_BankName : {0} |", uxbankbankName.Text)
+                strParams.AppendFormat("@p_BranchCode : {0} |", uxBankBranchCode.Text)
+                strParams.AppendFormat("@p_BranchName : {0} |", uxBankBranchName.Text)
+                strParams.AppendFormat("@p_City : {0} |", uxbankCity.Text)
+                strParams.AppendFormat("@p_Address : {0} |", uxBankAddress.Text)
+                strParams.AppendFormat("@p_Country : {0} |", uxbankCountry.SelectedValue)
+                strParams.AppendFormat("@p_SwiftCode : {0} |", uxBankSwiftCode.Text)
+                strParams.AppendFormat("@p_IBAN : {0} |", uxBankIBAN.Text)
+                strParams.AppendFormat("@p_AccountNumber : {0} |", uxBankAccNo.Text)
+                strParams.AppendFormat("@p_AccountName : {0} |", uxBankAccName.Text)
+                strParams.AppendFormat("@p_BranchAddress : {0} |", uxbankbranchAddress.Text)
+                strParams.AppendFormat("@p_BranchCity : {0} |", uxbankbranchCity.Text)
+                strParams.AppendFormat("@p_Error : {0} |", String.Empty)
+                strParams.AppendFormat("@p_OutId : {0} ", 0)
             End If
-            Return strXML
+            Return strParams
         Catch ex As Exception
             Throw ex
         End Try
@@ -458,7 +458,7 @@ Partial Public Class MoneyNetTransfer
         BindAccountGrid()
     End Sub
 
-    Private Sub uxbackMain_CheckedChanged(sender As Object, e As EventArgs) Handles uxGoHome.Click, uxbackMain.Click, uxbackMain1.Click, uxbackMain3.Click, uxbackMain2.Click, uxBackMain4.Click, uxBackMain5.Click, uxBackMain6.Click
+    Private Sub uxbackMain_Click(sender As Object, e As EventArgs) Handles uxGoHome.Click, uxbackMain.Click, uxbackMain1.Click, uxbackMain3.Click, uxbackMain2.Click, uxBackMain4.Click, uxBackMain5.Click, uxBackMain6.Click
         ViewState("Receipt") = Nothing
         ManagePanels(uxMain.ID)
     End Sub

@@ -141,7 +141,7 @@ Partial Class MoneyNetTransfer
             If ValidateDetails(uxAddRecipient.ID) Then
                 Exit Sub
             End If
-            Dim desc As String = oMoneyNetClient.SaveRecipientData(GenerateXMLForRecipient(0, 0).ToString)
+            Dim desc As String = oMoneyNetClient.SaveRecipientData(GenerateParamsForRecipient(0, 0).ToString)
             If desc.Contains("SUCCESS") Then
                 ' Val gives 0 for an empty or non-numeric hidden value, so only a positive ID
                 ' counts as an edit of an existing recipient.
@@ -173,7 +173,7 @@ Partial Class MoneyNetTransfer
             If ValidateDetails(uxAddRecipientBank.ID) Then
                 Exit Sub
             End If
-            Dim desc As String = oMoneyNetClient.SaveRecipientBankData(GenerateXMLForRecipientBank(0, 0).ToString)
+            Dim desc As String = oMoneyNetClient.SaveRecipientBankData(GenerateParamsForRecipientBank(0, 0).ToString)
             If desc.Contains("SUCCESS") Then
                 If Val(uxmodifyBankId.Value) > 0 Then
                     UserControls.MessageBox.Show("Recipient Bank updated successfully.")

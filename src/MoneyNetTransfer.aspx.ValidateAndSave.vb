@@ -41,14 +41,14 @@ Partial Public Class MoneyNetTransfer
                 End If
             End If
             ' To-currencies for which the bank panel requires a branch code.
-            Dim listMultiplierCurrencies As New List(Of String)
-            listMultiplierCurrencies.Add("JPY")
-            listMultiplierCurrencies.Add("ILS")
-            listMultiplierCurrencies.Add("GBP")
-            listMultiplierCurrencies.Add("INR")
-            listMultiplierCurrencies.Add("USD")
-            listMultiplierCurrencies.Add("CAD")
-            listMultiplierCurrencies.Add("AUD")
+            Dim listBranchCodeCurrencies As New List(Of String)
+            listBranchCodeCurrencies.Add("JPY")
+            listBranchCodeCurrencies.Add("ILS")
+            listBranchCodeCurrencies.Add("GBP")
+            listBranchCodeCurrencies.Add("INR")
+            listBranchCodeCurrencies.Add("USD")
+            listBranchCodeCurrencies.Add("CAD")
+            listBranchCodeCurrencies.Add("AUD")
 
             Dim ErrMsg As New StringBuilder()
             Select Case ctrlname
@@ -208,7 +208,7 @@ Partial Public Class MoneyNetTransfer
                     If listCountries.Contains(uxCountryBank.SelectedValue) AndAlso String.IsNullOrEmpty(uxIBANBank.Text) Then
                         ErrMsg.Append(String.Format("IBAN is required in {0}.<br>", uxCountryBank.SelectedItem.Text))
                     End If
-                    If listMultiplierCurrencies.Contains(uxToCurrency.SelectedValue) AndAlso String.IsNullOrEmpty(uxBranchCode.Text) Then
+                    If listBranchCodeCurrencies.Contains(uxToCurrency.SelectedValue) AndAlso String.IsNullOrEmpty(uxBranchCode.Text) Then
                         ErrMsg.Append(String.Format("Branch Code is required in {0}.<br>", uxCountryBank.SelectedItem.Text))
                     End If
                     ' Contains matches any selected value that includes the text, not only an
@@ -274,7 +274,7 @@ Partial Public Class MoneyNetTransfer
             If ValidateDetails(uxPaymenyOTPPnl.ID) Then Exit Sub
             ' Val gives 0 when OrgID is missing from view state, so the save is then sent with
             ' organisation 0.
-            Dim result As String = proxy.SaveMoneyNetData(GenerateXMLForValidation.ToString, GenerateXMLForSave.ToString, Val(ViewState("OrgID")))
+            Dim result As String = proxy.SaveMoneyNetData(GenerateParamsForValidation.ToString, GenerateParamsForSave.ToString, Val(ViewState("OrgID")))
             If result.Contains("SUCCESS") = True Then
                 Dim p As New MelleLio.WsHelpDesk.Proxy.AppGlobalClient
                 Dim mailmessage As New StringBuilder
